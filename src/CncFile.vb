@@ -30,6 +30,19 @@ Partial Public Class CncFile
         AddHandler Me.Load, AddressOf CncFile_Load
     End Sub
 
+    Private Sub CncFile_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        initialiseCollapse()
+        Traduction()
+        ComboLangage.SelectedIndex = 0
+        ComboTypeMachine.SelectedIndex = 0
+        zoomPart = 1
+        ' Origine en bas a gauche de la vue piece (ecran 482 x 404)
+        originePart = New Point(40, 364)
+        UserFileVC = Application.StartupPath & "\vc.xml"
+        charge_data_vc(UserFileVC)
+        chargelistVc()
+    End Sub
+
     '****************************************************************************************************
     ' TRADUCTION 
     '****************************************************************************************************
@@ -415,6 +428,12 @@ Partial Public Class CncFile
                 RichTextBoxPrepare.Text = progaffich.Text
                 Dim st As String = ColorationSyntaxique.RTB_Color_Rapide(RichTextBoxPrepare, Me)
                 progaffich.Rtf = st
+                ' Mono's RTF ends the last line with one more paragraph mark, which is taken off
+                ' again so the text keeps its length.
+                If progaffich.TextLength > RichTextBoxPrepare.TextLength Then
+                    progaffich.Select(RichTextBoxPrepare.TextLength, progaffich.TextLength - RichTextBoxPrepare.TextLength)
+                    progaffich.SelectedText = ""
+                End If
                 progaffich.SelectionStart = pos
             End If
         Catch ex As Exception

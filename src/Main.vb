@@ -333,7 +333,21 @@ Public Class Main
     End Sub
 
     Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
-
+        MsgBox(My.Application.Info.ProductName & " " & My.Application.Info.Version.ToString, MsgBoxStyle.Information, AboutToolStripMenuItem.Text)
+    End Sub
+    ''' <summary>
+    ''' One item per page of the plugins folder, with its file name in Tag. The menu is rebuilt from
+    ''' scratch on each call.
+    ''' </summary>
+    Friend Sub ListeScripts(ByVal menuScripts As ToolStripMenuItem)
+        menuScripts.DropDownItems.Clear()
+        For Each fichier As String In Directory.GetFiles(UserFolder & "\plugins", "*.html")
+            Dim nomFichier As String = Path.GetFileName(fichier)
+            Dim unScript As New ToolStripMenuItem(nomFichier.Replace(".html", "").Replace("_", " "))
+            unScript.Tag = nomFichier
+            AddHandler unScript.Click, AddressOf RunScript
+            menuScripts.DropDownItems.Add(unScript)
+        Next
     End Sub
     Public Sub RunScript(filename As String)
         Dim nF As String = filename
@@ -417,8 +431,8 @@ Public Class Main
 
     Private Sub InchToMetricToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InchToMetricToolStripMenuItem.Click
 
-        ' 0.03937008 is 1/25.4, the reciprocal of the factor in the Metric to Inch handler.
-        Dim dique As TransformValue = New TransformValue(activeFile.progaffich.Text, 0.03937008F)
+        ' 25.4 mm to the inch. The Metric to Inch handler uses its reciprocal, 0.03937008.
+        Dim dique As TransformValue = New TransformValue(activeFile.progaffich.Text, 25.4F)
 
         dique.traiteProg()
 
@@ -434,7 +448,7 @@ Public Class Main
 
     Private Sub MetricToInchToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MetricToInchToolStripMenuItem.Click
 
-        Dim dique As TransformValue = New TransformValue(activeFile.progaffich.Text, 25.4F)
+        Dim dique As TransformValue = New TransformValue(activeFile.progaffich.Text, 0.03937008F)
 
         dique.traiteProg()
 

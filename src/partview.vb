@@ -88,8 +88,8 @@ Public Class PartView
         drawAxes(e.Graphics, New Point(CncF.originePart.X + realPoint.X * CncF.zoomPart, CncF.originePart.Y - realPoint.Y * CncF.zoomPart), Color.Green)
 
         e.Graphics.DrawImage(p_origine.Image,
-                             CncF.originePart.X - p_origine.Width / 2,
-                             CncF.originePart.Y - p_origine.Height / 2,
+                             CncF.originePart.X - p_origine.Width \ 2,
+                             CncF.originePart.Y - p_origine.Height \ 2,
                              p_origine.Width,
                              p_origine.Height)
         'draws box
