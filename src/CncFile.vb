@@ -429,9 +429,9 @@ Partial Public Class CncFile
                 Dim st As String = ColorationSyntaxique.RTB_Color_Rapide(RichTextBoxPrepare, Me)
                 progaffich.Rtf = st
                 ' Mono's RTF ends the last line with one more paragraph mark, which is taken off
-                ' again so the text keeps its length.
-                If progaffich.TextLength > RichTextBoxPrepare.TextLength Then
-                    progaffich.Select(RichTextBoxPrepare.TextLength, progaffich.TextLength - RichTextBoxPrepare.TextLength)
+                ' again.
+                If progaffich.Text.Replace(vbCr, "") = RichTextBoxPrepare.Text.Replace(vbCr, "") & vbLf Then
+                    progaffich.Select(progaffich.TextLength - 1, 1)
                     progaffich.SelectedText = ""
                 End If
                 progaffich.SelectionStart = pos
