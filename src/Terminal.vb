@@ -189,7 +189,7 @@ Public Class Terminal
                 ' This removes the folder prefix, e.g. "...\TransfertConfig\Mill.xml" becomes
                 ' "\Mill.xml" and then "Mill".
                 Dim tempNomConfig As String = Mid(Line, Len(UserFolder & "\TransfertConfig") + 1)
-                tempNomConfig = Replace(tempNomConfig, "\", "")
+                tempNomConfig = Replace(tempNomConfig, Path.DirectorySeparatorChar, "")
                 ' GetFileSystemEntries also returns folders, so only existing .xml files are
                 ' listed.
                 If File.Exists(Line) And tempNomConfig.IndexOf(".xml") <> -1 Then

@@ -89,7 +89,7 @@ Module ManageTools
                 ' Mid is 1-based, so this keeps what follows the folder path, e.g. "\mill.lto",
                 ' and the separator is then removed.
                 Fichierstemp = Mid(fichier, Len(UserFolderTool) + 1)
-                Fichierstemp = Replace(Fichierstemp, "\", "")
+                Fichierstemp = Replace(Fichierstemp, Path.DirectorySeparatorChar, "")
                 ' The folder can also hold directories, hence File.Exists. ".lto" may appear
                 ' anywhere in the name, and every occurrence is removed.
                 If File.Exists(fichier) = True And Fichierstemp.IndexOf(".lto") <> -1 Then
@@ -131,7 +131,7 @@ Module ManageTools
             For Each fichier In Fichiers
                 Dim Fichierstemp As String
                 Fichierstemp = Mid(fichier, Len(UserFolderTool) + 1)
-                Fichierstemp = Replace(Fichierstemp, "\", "")
+                Fichierstemp = Replace(Fichierstemp, Path.DirectorySeparatorChar, "")
 
                 If File.Exists(fichier) = True And Fichierstemp.IndexOf(".lto") <> -1 Then
                     Dim S As String
@@ -330,7 +330,9 @@ Module ManageTools
                             tool1.actualgroupe = ComboListe.Text
                             Dim o1 As New ToolMini
                             ' Image.FromFile keeps the image file locked while the image is alive.
-                            o1.ImageMini.Image = Image.FromFile(UserFolderCutting & "\images\" & tool1.IMAGE_TOOL)
+                            ' Its path is written with '/', which Windows reads too, since Mono
+                            ' hands it to GDI+ without mapping '\'.
+                            o1.ImageMini.Image = Image.FromFile((UserFolderCutting & "\images\" & tool1.IMAGE_TOOL).Replace("\", "/"))
                             o1.LabelT.Text = "T" & T_S
                             o1.cncFileForm = CncFileForm
                             Dim stextDescript As String = ""
