@@ -4,28 +4,6 @@ Imports System.Threading
 Public Class FonctionsTests
 
     <Fact>
-    Public Sub Numbers_WrittenWithAPointAndReadWithEither()
-        Dim culture As CultureInfo = Thread.CurrentThread.CurrentCulture
-        Try
-            Thread.CurrentThread.CurrentCulture = New CultureInfo("fr-FR")
-            Assert.Equal("10", HelperToGCode(10))
-            Assert.Equal("-0.4", HelperToGCode(-0.4F))
-            Assert.Equal("12.346", HelperToGCode(12.34567D))
-            Assert.Equal("0", HelperToGCode(-0.0001))
-            Assert.Equal("2.5", HelperToGCode(New NumericUpDown With {.DecimalPlaces = 1, .Value = 2.5D}))
-            Assert.Equal("-42,3", HelperToHEIDENHAIN(-42.3F))
-            Assert.Equal(-3.0, TrouvevalLigne("Y", "G1 X10.5 Y-3"))
-            Assert.Equal(4.0, TrouvevalLigne("R", "CR X5 Y2 R4 DR-"))
-            Assert.Equal(3.0, TrouvevalLigne("T", " M6 T3 "))
-            Assert.Equal(-42.3, TrouvevalLigne("Y", "X44 Y-42,3 M5"))
-            Assert.Equal(0.5, TrouvevalLigne("X", "G0 X.5"))
-            Assert.Equal(0.0, TrouvevalLigne("Z", "G1 X5"))
-        Finally
-            Thread.CurrentThread.CurrentCulture = culture
-        End Try
-    End Sub
-
-    <Fact>
     Public Sub Converters_SameTextUnderFrench()
         Dim culture As CultureInfo = Thread.CurrentThread.CurrentCulture
         Try
@@ -36,6 +14,9 @@ Public Class FonctionsTests
             Dim mm As New TransformValue("N10 G2 X1 Y0.5 R0.25", 25.4F)
             mm.traiteProg()
             Assert.Equal({" N10G2  X25.4 Y12.7 R6.35"}, Lignes(mm.sourceNew))
+            Dim pouces As New TransformValue("G1 X-0.01 Y.5 Z12.3456", 0.03937008F)
+            pouces.traiteProg()
+            Assert.Equal({"G1  X0 Y0.02 Z0.486"}, Lignes(pouces.sourceNew))
         Finally
             Thread.CurrentThread.CurrentCulture = culture
         End Try

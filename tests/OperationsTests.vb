@@ -128,12 +128,12 @@ Public Class OperationsTests
         Dim pv As New PartView(f)
         pv.toolmode = 1
         pv.Show()
-        pv.TextProg.Text = "G0 X10 Y20" & vbCrLf & "G1 X30 (Y99)" & vbCrLf & "G2 Y5;" & vbCrLf & "M5" & vbCrLf
+        pv.TextProg.Text = "G0 X10 Y20" & vbCrLf & "G1 X30 (Y99)" & vbCrLf & "G2 Y5;" & vbCrLf & "M5" & vbCrLf & "L X12,5" & vbCrLf
         Clic(pv.ecran, 50, 354)
         Assert.EndsWith("L X10 Y10;" & vbCrLf, pv.TextProg.Text)
-        Assert.Equal({New PointF(10, 20), New PointF(30, 20), New PointF(30, 5), New PointF(10, 10)}, pv.selectedPoints.Take(4))
-        Assert.Equal({0, 1, 2, 2}, pv.metas.Take(4))
-        Assert.Equal(-0.01F, pv.selectedPoints(4).X)
+        Assert.Equal({New PointF(10, 20), New PointF(30, 20), New PointF(30, 5), New PointF(12.5, 5), New PointF(10, 10)}, pv.selectedPoints.Take(5))
+        Assert.Equal({0, 1, 2, 2, 2}, pv.metas.Take(5))
+        Assert.Equal(-0.01F, pv.selectedPoints(5).X)
     End Sub
 
     <Fact>
