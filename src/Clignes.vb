@@ -13,13 +13,13 @@ Public Class Clignes
     Public longueurG(1) As Double
     Public longueurPercage As Double
     Public nbChgTool As Integer
-    Private texte As String = ""
+    Private heidenhain As Boolean
     Private bougeX, bougeY, bougeZ As Boolean
 
     Public Sub LoadFile(ByVal path As String)
         tailleFile = FileLen(path)
         Dim lignes() As String = File.ReadAllLines(path)
-        texte = String.Join(vbLf, lignes)
+        heidenhain = lignes.Any(Function(l) l.Contains("BEGIN PGM"))
         numberOfLigne = lignes.Length
 
         ' G words, X Y Z and the cycle's R and Z are modal, as on the control
@@ -74,7 +74,7 @@ Public Class Clignes
     End Function
 
     Public Function TrouveLang() As String
-        If texte.IndexOf("BEGIN PGM") <> -1 Then Return "HEIDENHAIN CODE"
+        If heidenhain Then Return "HEIDENHAIN CODE"
         Return "G-CODE ISO"
     End Function
 End Class

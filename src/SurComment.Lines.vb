@@ -12,7 +12,7 @@ Partial Public Class SurComment
 		If rtb Is Nothing OrElse rtb.TextLength = 0 Then Return lignes.ToArray()
 		Dim premiere As Integer = rtb.GetLineFromCharIndex(rtb.GetCharIndexFromPosition(New Point(0, 0)))
 		Dim derniere As Integer = rtb.GetLineFromCharIndex(rtb.GetCharIndexFromPosition(New Point(0, rtb.ClientSize.Height - 1)))
-		For i As Integer = premiere To Math.Min(derniere, rtb.Lines.Length - 1)
+		For i As Integer = premiere To Math.Min(derniere, rtb.GetLineFromCharIndex(rtb.TextLength))
 			lignes.Add(i + 1)
 		Next
 		Return lignes.ToArray()
