@@ -1,4 +1,3 @@
-Imports System.ComponentModel
 
 ''' <summary>
 ''' The gutter that numbers the editor's lines, left of its RichTextBox.
