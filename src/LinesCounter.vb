@@ -1,4 +1,3 @@
-
 ''' <summary>
 ''' The gutter that numbers the editor's lines, left of its RichTextBox.
 ''' </summary>
