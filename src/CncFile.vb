@@ -417,9 +417,9 @@ Partial Public Class CncFile
             ' such as overtyping one character, is not recoloured unless force is set.
             If progaffich.Text.Length <> RichTextBoxPrepare.Text.Length Or force = True Then
                 SurComment1.Refresh()
-                ' Assigning Rtf moves the caret, so its position is saved here and restored after
-                ' the assignment.
-                Dim pos As Integer = progaffich.SelectionStart
+                ' Assigning Rtf moves the caret and drops the CRs, so its position without them is
+                ' saved here and restored after the assignment.
+                Dim pos As Integer = progaffich.Text.Substring(0, progaffich.SelectionStart).Replace(vbCr, "").Length
                 ' The hidden box gets the editor font so the RTF built from it keeps the same font
                 ' when assigned back.
                 RichTextBoxPrepare.Font = progaffich.Font
@@ -434,7 +434,7 @@ Partial Public Class CncFile
                     progaffich.Select(progaffich.TextLength - 1, 1)
                     progaffich.SelectedText = ""
                 End If
-                progaffich.SelectionStart = pos
+                progaffich.Select(pos, 0)
             End If
         Catch ex As Exception
         End Try
@@ -571,7 +571,7 @@ Partial Public Class CncFile
                 Try
                     Dim startinfo As New Process
                     startinfo.StartInfo.FileName = appsimulCNC
-                    startinfo.StartInfo.Arguments = path
+                    startinfo.StartInfo.Arguments = """" & path & """"
                     startinfo.Start()
                     Me.Cursor = System.Windows.Forms.Cursors.Default
                     LabelLaunchOnSimulCNC.Visible = True

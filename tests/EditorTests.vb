@@ -114,6 +114,15 @@ Public Class EditorTests
     End Sub
 
     <Fact>
+    Public Sub Colouring_KeepsTheCaretWithNothingSelected()
+        Dim f As CncFile = Editeur("N10 G0 X1" & vbCrLf & "N20 G1 Y2")
+        f.progaffich.Select(11, 0)
+        f.PrepareColor(True)
+        f.progaffich.SelectedText = "Q"
+        Assert.Equal("N10 G0 X1" & vbLf & "QN20 G1 Y2", f.progaffich.Text.Replace(vbCr, ""))
+    End Sub
+
+    <Fact>
     Public Sub ToolCalls_FoundOutsideComments()
         Assert.Equal("12", TrouveM6("M6 T12 (ROUGHING)"))
         Assert.Equal("3", TrouveM6("T0303"))
