@@ -15,7 +15,7 @@ Public Class FindAndReplace
         If GlobalVars.FMain.activeFile Is Nothing = False Then
             ' Replaces every case-sensitive match. With no active file, the form stays open.
             GlobalVars.FMain.activeFile.progaffich.Text = GlobalVars.FMain.activeFile.progaffich.Text.Replace(TextFind.Text, TextReplace.Text)
-            GlobalVars.FMain.activeFile.PrepareColor(False)
+            GlobalVars.FMain.activeFile.PrepareColor(True)
             Me.Close()
         End If
 

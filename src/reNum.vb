@@ -1,7 +1,7 @@
 Module reNum
     ''' <summary>
-    ''' The first line always gets N0005, and later lines get 2·numauto, 3·numauto and so on.
-    ''' numauto = 10 gives N0005, N0020, N0030.
+    ''' The first line gets numauto, and later lines get 2·numauto, 3·numauto and so on.
+    ''' numauto = 10 gives N0010, N0020, N0030.
     ''' </summary>
     Public Sub ReNumAuto(ByVal activeFile As CncFile, ByVal numauto As Integer)
         Dim longsectors As Long
@@ -21,7 +21,7 @@ Module reNum
         i1 = 0
 
         longsectors = projetdeb.Length
-        projetdeb = "N" & "0005" & " " & projetdeb
+        projetdeb = "N" & Format(numauto, "0000") & " " & projetdeb
 
         i1 = projetdeb.IndexOf(CChar(vbLf), i1 + 1)
         While i1 <> -1

@@ -71,12 +71,15 @@ Public Class MainTests
     Public Sub FindAndReplace_ReplacesInTheActiveEditor()
         Dim m As Main = NouveauMain()
         m.activeFile.progaffich.Text = "G0 X10" & vbLf & "G0 Y10"
+        m.activeFile.PrepareColor(True)
         Dim fr As New FindAndReplace(m)
         fr.Show()
-        fr.TextFind.Text = "G0 "
-        fr.TextReplace.Text = "G00 "
+        fr.TextFind.Text = "X10"
+        fr.TextReplace.Text = "X15"
         fr.BtnOk.PerformClick()
-        Assert.Equal({"G00 X10", "G00 Y10"}, Lignes(m.activeFile.progaffich.Text))
+        Assert.Equal({"G0 X15", "G0 Y10"}, Lignes(m.activeFile.progaffich.Text))
+        m.activeFile.progaffich.Select(0, 1)
+        Assert.Equal(Color.Red.ToArgb, m.activeFile.progaffich.SelectionColor.ToArgb)
     End Sub
 
     <Fact>
@@ -87,7 +90,7 @@ Public Class MainTests
         Assert.Equal({"N0005 G0 X0", "N0010 G1 X5", "N0015 M30"}, Lignes(m.activeFile.progaffich.Text))
         m.activeFile.progaffich.Text = "G0 X0" & vbLf & "G1 X5" & vbLf & "M30"
         m.RenumberLinesTool10.PerformClick()
-        Assert.Equal({"N0005 G0 X0", "N0020 G1 X5", "N0030 M30"}, Lignes(m.activeFile.progaffich.Text))
+        Assert.Equal({"N0010 G0 X0", "N0020 G1 X5", "N0030 M30"}, Lignes(m.activeFile.progaffich.Text))
     End Sub
 
     <Fact>
