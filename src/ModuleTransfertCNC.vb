@@ -54,6 +54,9 @@ Module ModuleTransfertCNC
             e = xml.CreateElement("Var_chkCD")
             e.InnerText = CStr(Var_chkCD)
             r.AppendChild(e)
+            e = xml.CreateElement("Var_gbMode")
+            e.InnerText = CStr(Var_gbMode)
+            r.AppendChild(e)
             xml.DocumentElement.AppendChild(r)
             indice += 1
 
@@ -95,6 +98,7 @@ Module ModuleTransfertCNC
                 If y.LocalName = "Var_chkCTS" Then Var_chkCTS = CBool(y.InnerText)
                 If y.LocalName = "Var_chkDSR" Then Var_chkDSR = CBool(y.InnerText)
                 If y.LocalName = "Var_chkCD" Then Var_chkCD = CBool(y.InnerText)
+                If y.LocalName = "Var_gbMode" Then Var_gbMode = CInt(y.InnerText)
 
             Next
         Next

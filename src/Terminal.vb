@@ -41,7 +41,7 @@ Public Class Terminal
         ' The integer maps onto the StopBits enum: "1" is One, "2" is Two, and "3" is
         ' OnePointFive.
         comport.StopBits = CInt(cmbStopBits.Text)
-        comport.Parity = IO.Ports.Parity.Even
+        comport.Parity = [Enum].Parse(GetType(IO.Ports.Parity), cmbParity.Text)
         comport.PortName = cmbPortName.Text
         comport.Encoding = System.Text.Encoding.ASCII
         comport.DtrEnable = chkDTR.Checked
@@ -94,6 +94,7 @@ Public Class Terminal
                 comport.WriteLine(lineInput)
                 lineInput = myStreamReader.ReadLine()
             Loop
+            myStreamReader.Close()
 
         End If
 

@@ -10,7 +10,7 @@ Public Class TransferTests
 
     Private Sub Efface()
         Var_PortName = "" : Var_BaudRate = "" : Var_Parity = "" : Var_DataBits = "" : Var_StopBits = ""
-        Var_chkDTR = False : Var_chkRTS = False
+        Var_chkDTR = False : Var_chkRTS = False : Var_gbMode = 0
     End Sub
 
     <Fact>
@@ -20,7 +20,7 @@ Public Class TransferTests
             File.Delete(f)
         Next
         Var_PortName = "COM3" : Var_BaudRate = "9600" : Var_Parity = "Odd" : Var_DataBits = "8" : Var_StopBits = "2"
-        Var_chkDTR = True : Var_chkRTS = False
+        Var_chkDTR = True : Var_chkRTS = False : Var_gbMode = 2
         SaveTransfertCNC(UserFolder & "\TransfertConfig\Mill.xml")
         Efface()
         Dim t As New Terminal
@@ -31,6 +31,7 @@ Public Class TransferTests
         Assert.Equal({"COM3", "9600", "Odd", "8", "2"}, {Var_PortName, Var_BaudRate, Var_Parity, Var_DataBits, Var_StopBits})
         Assert.True(Var_chkDTR)
         Assert.False(Var_chkRTS)
+        Assert.Equal(2, Var_gbMode)
     End Sub
 
 End Class
