@@ -187,7 +187,8 @@ Public Class C_TOOL
                     If list2(i) <> "" Then
                         Dim list3() As String = list2(i).Split(":"c)
                         If list3(0) = list Then
-                            _POT = _POT.Replace(list2(i) & ";", "")
+                            ' The ";" in front keeps "BA:3;" whole when "A:3;" is removed.
+                            _POT = (";" & _POT).Replace(";" & list2(i) & ";", ";").Substring(1)
                         End If
                     End If
                     i += 1

@@ -573,11 +573,11 @@ Partial Public Class CncFile
                     startinfo.StartInfo.FileName = appsimulCNC
                     startinfo.StartInfo.Arguments = """" & path & """"
                     startinfo.Start()
-                    Me.Cursor = System.Windows.Forms.Cursors.Default
-                    LabelLaunchOnSimulCNC.Visible = True
                 Catch ex As Exception
                     MsgBox("Error : " & ex.Message)
                 End Try
+                Me.Cursor = System.Windows.Forms.Cursors.Default
+                LabelLaunchOnSimulCNC.Visible = True
             End If
         Else
             Me.Cursor = System.Windows.Forms.Cursors.Default

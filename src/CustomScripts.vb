@@ -29,8 +29,9 @@ Public Class CustomScripts
                 If Not oInputElement.InnerText Is Nothing Then 'si lment si lmnet nest pas null
                     If oInputElement.InnerText.Trim() <> "" Then
                         If id = "code" Then
-                            ' InnerHtml keeps entities encoded. The last matching textarea wins.
-                            Code = oInputElement.InnerHtml
+                            ' InnerHtml keeps entities encoded, so they are decoded. The last
+                            ' matching textarea wins.
+                            Code = System.Net.WebUtility.HtmlDecode(oInputElement.InnerHtml)
                             If Code <> TextBody.Text Then
                                 TextBody.Text = Code
                             End If

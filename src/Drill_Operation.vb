@@ -95,8 +95,11 @@ Public Class Drill_Operation
 
     Private Sub Drill_Operation_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
-        ' Replaces the designer's "G80;" footer with this file's own end-of-block.
-        Me.TextFooter.Text = "G80" & CNCFILE.EOB
+        ' Replaces the designer's "G80;" footer with this file's own end-of-block. Without a file,
+        ' the main window's active file is taken, as in generepercagechange; with none, the
+        ' designer's footer stays.
+        If CNCFILE Is Nothing Then CNCFILE = GlobalVars.FMain.activeFile
+        If CNCFILE IsNot Nothing Then Me.TextFooter.Text = "G80" & CNCFILE.EOB
 
         Traduction.traducAll(Me)
 

@@ -68,7 +68,11 @@ Public Class GCODEtoHEIDENHAIN
                     End If
 
                     ' The G word must be followed by a space, so "G1X10" does not change the mode.
-                    ' The checks run G1, G2, G3 in turn, so the last match wins.
+                    ' The checks run G0, G1, G2, G3 in turn, so the last match wins. A rapid move
+                    ' gives an L block too, and it ends an arc mode.
+                    If LigneActuelle.IndexOf("G0 ") <> -1 Or LigneActuelle.IndexOf("G00 ") <> -1 Then
+                        ModeG = "G1"
+                    End If
                     If LigneActuelle.IndexOf("G1 ") <> -1 Or LigneActuelle.IndexOf("G01 ") <> -1 Then
                         ModeG = "G1"
                     End If
@@ -156,6 +160,11 @@ Public Class GCODEtoHEIDENHAIN
         If LigneReussi.IndexOf("/") <> -1 Then LigneReussi = Mid(LigneReussi, 1, LigneReussi.IndexOf("/"))
         If LigneReussi.IndexOf("T") <> -1 Then
             'exception un seul tool 101 opur 1 tools then add M6 
+            ' The four-digit forms of tools 10 to 12 go first, or "T101" would take "T1010" as tool 1.
+            LigneReussi = Replace(LigneReussi, "T1010", " M6 T10 ")
+            LigneReussi = Replace(LigneReussi, "T1111", " M6 T11 ")
+            LigneReussi = Replace(LigneReussi, "T1212", " M6 T12 ")
+
             LigneReussi = Replace(LigneReussi, "T101", " M6 T1 ")
             LigneReussi = Replace(LigneReussi, "T202", " M6 T2 ")
             LigneReussi = Replace(LigneReussi, "T303", " M6 T3 ")
@@ -179,10 +188,6 @@ Public Class GCODEtoHEIDENHAIN
             LigneReussi = Replace(LigneReussi, "T010010", " M6 T10 ")
             LigneReussi = Replace(LigneReussi, "T011011", " M6 T11 ")
             LigneReussi = Replace(LigneReussi, "T012012", " M6 T12 ")
-
-            LigneReussi = Replace(LigneReussi, "T1010", " M6 T10 ")
-            LigneReussi = Replace(LigneReussi, "T1111", " M6 T11 ")
-            LigneReussi = Replace(LigneReussi, "T1212", " M6 T12 ")
 
             LigneReussi = Replace(LigneReussi, "T1313", " M6 T13 ")
             LigneReussi = Replace(LigneReussi, "T1414", " M6 T14 ")

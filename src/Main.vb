@@ -41,7 +41,7 @@ Public Class Main
         If WriteTxt.LangageApplication.IndexOf("de") <> -1 Then
             WriteTxt.LangageApplication = "de-DE"
         End If
-        If WriteTxt.LangageApplication.IndexOf("zn") <> -1 Then
+        If WriteTxt.LangageApplication.IndexOf("zh") <> -1 Then
             WriteTxt.LangageApplication = "zh-CHS"
         End If
         WriteTxt.SauverTexte(WriteTxt.UserFolder & "\loca.txt", WriteTxt.LangageApplication)
@@ -156,7 +156,7 @@ Public Class Main
         'ouvre et lit le fichier
         Flux = System.IO.File.OpenRead(xfile)
         'lit vers un stream
-        strReader = New StreamReader(Flux, System.Text.Encoding.ASCII)
+        strReader = New StreamReader(Flux, System.Text.Encoding.Default)
         'lit depuis le début
         strReader.BaseStream.Seek(0, SeekOrigin.Begin)
         'CHARGE EN DEBUT
@@ -401,9 +401,10 @@ Public Class Main
         ' The ".zip" test is case-sensitive and matches anywhere in the path.
         If OpenF.FileName <> "" And OpenF.FileName.IndexOf(".zip") <> -1 Then
 
-            Dim zip As New ZipFile(OpenF.FileName)
-            ' Files already in plugins with the same names are replaced without asking.
-            zip.ExtractAll(UserFolder & "\plugins", ExtractExistingFileAction.OverwriteSilently)
+            Using zip As New ZipFile(OpenF.FileName)
+                ' Files already in plugins with the same names are replaced without asking.
+                zip.ExtractAll(UserFolder & "\plugins", ExtractExistingFileAction.OverwriteSilently)
+            End Using
 
             MsgBox("Import OK !")
         End If

@@ -25,6 +25,10 @@ Module ModuleFindFunction
         End If
 
         If ch.IndexOf("T") <> -1 Then
+            ' The four-digit forms of tools 10 to 12 go first, or "T101" would take "T1010" as tool 1.
+            ch = Replace(ch, "T1010", " M6 T10 ")
+            ch = Replace(ch, "T1111", " M6 T11 ")
+            ch = Replace(ch, "T1212", " M6 T12 ")
             ch = Replace(ch, "T101", " M6 T1 ")
             ch = Replace(ch, "T202", " M6 T2 ")
             ch = Replace(ch, "T303", " M6 T3 ")
@@ -46,9 +50,6 @@ Module ModuleFindFunction
             ch = Replace(ch, "T010010", " M6 T10 ")
             ch = Replace(ch, "T011011", " M6 T11 ")
             ch = Replace(ch, "T012012", " M6 T12 ")
-            ch = Replace(ch, "T1010", " M6 T10 ")
-            ch = Replace(ch, "T1111", " M6 T11 ")
-            ch = Replace(ch, "T1212", " M6 T12 ")
             ch = Replace(ch, "T1313", " M6 T13 ")
             ch = Replace(ch, "T1414", " M6 T14 ")
             ch = Replace(ch, "T1515", " M6 T15 ")
@@ -97,7 +98,7 @@ Module ModuleFindFunction
 
         j = ch.Length
 
-        While i < j
+        While i <= j
             ch1 = Mid(ch, i, 1)
 
             ' ----------------------------------------

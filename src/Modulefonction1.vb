@@ -1,9 +1,9 @@
 Module Modulefonction1
     ''' <summary>
-    ''' radians and degrées are only assigned inside agl2L, so code reading radians before the first
-    ''' agl2L call gets 0.
+    ''' radians holds the degree-to-radian factor from the start; agl2L assigns it again, with
+    ''' degrées.
     ''' </summary>
-    Public radians As Double
+    Public radians As Double = 0.017453292516666667
     Public degrees As Double
     Public degrées As Double
 

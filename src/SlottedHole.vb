@@ -32,9 +32,9 @@ Public Class SlottedHole
             Dim LUM As PointF = New PointF(mylum.X1, mylum.Y1)
             Dim LUM2 As PointF = rotationpoint(LUM, Convert.ToSingle(Lenght.Value), Convert.ToSingle(AngleFirst.Value))
             ' Writing posX1 and posY1 re-enters this method through their ValueChanged handlers. A
-            ' result outside -200..200 makes NumericUpDown throw.
-            posX1.Value = LUM2.X
-            posY1.Value = LUM2.Y
+            ' result outside -200..200 is held at the field's limit, as a typed value would be.
+            posX1.Value = Math.Max(posX1.Minimum, Math.Min(posX1.Maximum, CDec(LUM2.X)))
+            posY1.Value = Math.Max(posY1.Minimum, Math.Min(posY1.Maximum, CDec(LUM2.Y)))
         End If
         mylum.X2() = Convert.ToSingle(posX1.Value)
         mylum.Y2() = Convert.ToSingle(posY1.Value)
@@ -147,11 +147,11 @@ Public Class SlottedHole
 
         If detend < profind Then detend = profind
         Do While detend >= profind
-            Gtxt &= "G0 G40 Z" & Math.Round(Z, 2) & CNCFILE.EOB & WriteToolCall.Sl
-            Gtxt &= "G0 X" & Math.Round(lum._X1, 2) & " Y" & Math.Round(lum._Y1, 2) & CNCFILE.EOB & WriteToolCall.Sl
-            Gtxt &= "G1 Z" & Math.Round(detend, 2) & CNCFILE.EOB & WriteToolCall.Sl
+            Gtxt &= "G0 G40 Z" & Fonctions.HelperToGCode(Math.Round(Z, 2)) & CNCFILE.EOB & WriteToolCall.Sl
+            Gtxt &= "G0 X" & Fonctions.HelperToGCode(Math.Round(lum._X1, 2)) & " Y" & Fonctions.HelperToGCode(Math.Round(lum._Y1, 2)) & CNCFILE.EOB & WriteToolCall.Sl
+            Gtxt &= "G1 Z" & Fonctions.HelperToGCode(Math.Round(detend, 2)) & CNCFILE.EOB & WriteToolCall.Sl
             Gtxt &= GenereTrajectForLum(lum)
-            Gtxt &= "G0 Z" & Math.Round(Z, 2) & CNCFILE.EOB & WriteToolCall.Sl
+            Gtxt &= "G0 Z" & Fonctions.HelperToGCode(Math.Round(Z, 2)) & CNCFILE.EOB & WriteToolCall.Sl
             ' The clamp assigns profind exactly, so this equality ends the loop after the pass at
             ' End Z. The loop ends because Progress Z cannot go below 0.1.
             If detend = profind Then Exit Do
@@ -178,7 +178,7 @@ Public Class SlottedHole
         ANGLEReliant = ANGLEReliant * radians
         Textprog = ""
 
-        Textprog = "G1 G40 X" & Math.Round(lum._X1, coefmulti) & " Y" & Math.Round(lum._Y1, coefmulti) & CNCFILE.EOB & WriteToolCall.Sl
+        Textprog = "G1 G40 X" & Fonctions.HelperToGCode(Math.Round(lum._X1, coefmulti)) & " Y" & Fonctions.HelperToGCode(Math.Round(lum._Y1, coefmulti)) & CNCFILE.EOB & WriteToolCall.Sl
 
         ' Example with radius 7.5, angle 0, start (10,10) and end (100,10). The path goes to P1
         ' (10,17.5), arcs counter-clockwise to (10,2.5), runs to (100,2.5), arcs to P3 (100,17.5),
@@ -187,21 +187,21 @@ Public Class SlottedHole
         P1.Y = lum._Y1 + (lum._RAYON * Math.Sin(angle + ANGLEReliant))
         ' Left compensation is switched on during this lead-in move. It is cancelled again on the
         ' move back to the start point.
-        Textprog &= "G1 G41 X" & Math.Round(P1.X, coefmulti) & " Y" & Math.Round(P1.Y, coefmulti) & CNCFILE.EOB & WriteToolCall.Sl
+        Textprog &= "G1 G41 X" & Fonctions.HelperToGCode(Math.Round(P1.X, coefmulti)) & " Y" & Fonctions.HelperToGCode(Math.Round(P1.Y, coefmulti)) & CNCFILE.EOB & WriteToolCall.Sl
         P2.X = lum._X1 + (lum._RAYON * Math.Cos(angle - ANGLEReliant))
         P2.Y = lum._Y1 + (lum._RAYON * Math.Sin(angle - ANGLEReliant))
-        Textprog &= "G3 X" & Math.Round(P2.X, coefmulti) & " Y" & Math.Round(P2.Y, coefmulti) & " R" & lum._RAYON & CNCFILE.EOB & WriteToolCall.Sl
+        Textprog &= "G3 X" & Fonctions.HelperToGCode(Math.Round(P2.X, coefmulti)) & " Y" & Fonctions.HelperToGCode(Math.Round(P2.Y, coefmulti)) & " R" & Fonctions.HelperToGCode(lum._RAYON) & CNCFILE.EOB & WriteToolCall.Sl
 
         P2.X = lum._X2 + (lum._RAYON * Math.Cos(angle - ANGLEReliant))
         P2.Y = lum._Y2 + (lum._RAYON * Math.Sin(angle - ANGLEReliant))
-        Textprog &= "G1 X" & Math.Round(P2.X, coefmulti) & " Y" & Math.Round(P2.Y, coefmulti) & CNCFILE.EOB & WriteToolCall.Sl
+        Textprog &= "G1 X" & Fonctions.HelperToGCode(Math.Round(P2.X, coefmulti)) & " Y" & Fonctions.HelperToGCode(Math.Round(P2.Y, coefmulti)) & CNCFILE.EOB & WriteToolCall.Sl
 
         P3.X = lum._X2 + (lum._RAYON * Math.Cos(angle + ANGLEReliant))
         P3.Y = lum._Y2 + (lum._RAYON * Math.Sin(angle + ANGLEReliant))
-        Textprog &= "G3 X" & Math.Round(P3.X, coefmulti) & " Y" & Math.Round(P3.Y, coefmulti) & " R" & lum._RAYON & CNCFILE.EOB & WriteToolCall.Sl
+        Textprog &= "G3 X" & Fonctions.HelperToGCode(Math.Round(P3.X, coefmulti)) & " Y" & Fonctions.HelperToGCode(Math.Round(P3.Y, coefmulti)) & " R" & Fonctions.HelperToGCode(lum._RAYON) & CNCFILE.EOB & WriteToolCall.Sl
 
-        Textprog &= "G1 X" & Math.Round(P1.X, coefmulti) & " Y" & Math.Round(P1.Y, coefmulti) & CNCFILE.EOB & WriteToolCall.Sl
-        Textprog &= "G1 G40 X" & Math.Round(lum._X1, coefmulti) & " Y" & Math.Round(lum._Y1, coefmulti) & CNCFILE.EOB & WriteToolCall.Sl
+        Textprog &= "G1 X" & Fonctions.HelperToGCode(Math.Round(P1.X, coefmulti)) & " Y" & Fonctions.HelperToGCode(Math.Round(P1.Y, coefmulti)) & CNCFILE.EOB & WriteToolCall.Sl
+        Textprog &= "G1 G40 X" & Fonctions.HelperToGCode(Math.Round(lum._X1, coefmulti)) & " Y" & Fonctions.HelperToGCode(Math.Round(lum._Y1, coefmulti)) & CNCFILE.EOB & WriteToolCall.Sl
 
         Return Textprog
 

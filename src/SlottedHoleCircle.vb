@@ -70,7 +70,7 @@ Public Class SlottedHoleCircle
         tx = tx & "G1 Z[zprogress]" & CNCFILE.EOB & WriteToolCall.Sl
         tx = tx & "G3 X" & Fonctions.HelperToGCode(lum.X2) & _
                   " Y" & Fonctions.HelperToGCode(lum.Y2) & _
-                  " R" & Me.BigRayon.Value & CNCFILE.EOB & WriteToolCall.Sl
+                  " R" & Fonctions.HelperToGCode(Me.BigRayon.Value) & CNCFILE.EOB & WriteToolCall.Sl
 
         posplotvIN = New PointF(lum.X2, lum.Y2)
         Dim point21 As PointF = rotationpoint(posplotvIN, taille_reel, nivlumfin)
@@ -138,6 +138,10 @@ Public Class SlottedHoleCircle
     End Sub
 
     Private Sub Diameter_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AngleEcart.ValueChanged
+        generePatternChange()
+    End Sub
+
+    Private Sub BigRayon_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BigRayon.ValueChanged
         generePatternChange()
     End Sub
 

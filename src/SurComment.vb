@@ -134,7 +134,7 @@ Partial Public Class SurComment
 		With e.Graphics
 			' The blue right border is drawn before the parent check, so it shows even while
 			' the panel is unattached.
-			.DrawLine(New Pen(Brushes.Blue, 1), New Point(Width - 0.5, 0), New Point(Width - 0.5, Height - 1))
+			.DrawLine(Pens.Blue, New Point(Width - 0.5, 0), New Point(Width - 0.5, Height - 1))
 		End With
 		' Don't allow any drawing if there is no parent RichTextbox
 		If mParent Is Nothing Then Return
@@ -188,6 +188,9 @@ Partial Public Class SurComment
 
 		Next
 		If Not textBrush Is Nothing Then textBrush.Dispose()
+		foreBrushF.Dispose()
+		StopPen.Dispose()
+		sf.Dispose()
 	End Sub
 
 	''' <summary>

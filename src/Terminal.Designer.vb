@@ -159,7 +159,7 @@ Partial Class Terminal
         'cmbBaudRate
         '
         Me.cmbBaudRate.FormattingEnabled = True
-        Me.cmbBaudRate.Items.AddRange(New Object() {"300", "600", "1200", "2400", "4800", "9600", "14400", "28800", "36000", "115000"})
+        Me.cmbBaudRate.Items.AddRange(New Object() {"300", "600", "1200", "2400", "4800", "9600", "14400", "28800", "36000", "115200"})
         Me.cmbBaudRate.Location = New System.Drawing.Point(86, 35)
         Me.cmbBaudRate.Name = "cmbBaudRate"
         Me.cmbBaudRate.Size = New System.Drawing.Size(69, 21)

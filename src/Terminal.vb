@@ -79,7 +79,7 @@ Public Class Terminal
                 Dim hexstring As Byte() = HexStringToByteArray(txtSendData.Text)
                 comport.Write(hexstring, 0, hexstring.Length)
             Catch errormsg As Exception
-
+                Log(errormsg.Message)
             End Try
 
         ElseIf rbFil.Checked Then
@@ -124,9 +124,9 @@ Public Class Terminal
             Return Nothing
         End If
         Dim numBytes As Byte(), i As Integer, j As Integer
-        ' VB "/" divides as floating point, so an even length such as "0A1B" (4 chars) gives 4/2-1
-        ' = 1, an array of 2 bytes.
-        numBytes = New Byte(Len(str) / 2 - 1) {} ' zero offset
+        ' One byte per pair, the last one alone for an odd length: "0A1B" (4 chars) gives
+        ' (4+1)\2-1 = 1, an array of 2 bytes, and "0A1" also 2.
+        numBytes = New Byte((Len(str) + 1) \ 2 - 1) {} ' zero offset
         j = 0
         For i = 1 To Len(str) Step 2
             ' Each pair becomes one byte, e.g. Mid gives "1B" and Val("&H1B") = 27. The text must

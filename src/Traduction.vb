@@ -23,12 +23,12 @@ Module Traduction
             If strType = "System.Windows.Forms.MenuStrip" Then
                 Dim mnu As MenuStrip = DirectCast(ctlChild, MenuStrip)
                 ' parcourir tous les menus (même les sous-items)
-                For Each it As ToolStripMenuItem In mnu.Items
+                For Each it As ToolStripMenuItem In mnu.Items.OfType(Of ToolStripMenuItem)()
                     tradControl(it)
 
-                    For Each it2 As ToolStripMenuItem In it.DropDownItems
+                    For Each it2 As ToolStripMenuItem In it.DropDownItems.OfType(Of ToolStripMenuItem)()
                         tradControl(it2)
-                        For Each it3 As ToolStripMenuItem In it2.DropDownItems
+                        For Each it3 As ToolStripMenuItem In it2.DropDownItems.OfType(Of ToolStripMenuItem)()
                             tradControl(it3)
                         Next
                     Next

@@ -109,12 +109,13 @@ Module WriteTxt
             WriteTexte = True
         Else
             Try
-                FileOpen(1, sFile, OpenMode.Input)
+                FileOpen(1, sFile, OpenMode.Output)
                 PrintLine(1, texte)
                 FileClose(1)
                 writeOK = True
 
             Catch ex As Exception
+                FileClose(1)
             End Try
 
             Try

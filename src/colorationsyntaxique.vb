@@ -58,7 +58,9 @@ Module ColorationSyntaxique
 			End With
 		End If
 
-		Return MyDoc.Rtf
+		Dim rtf As String = MyDoc.Rtf
+		MyDoc.Dispose()
+		Return rtf
 	End Function
 
 	''' <summary>
@@ -66,11 +68,11 @@ Module ColorationSyntaxique
 	''' by a line feed and colours that line feed too.
 	''' </summary>
 	Sub Colormot(ByVal rtb As RichTextBox, ByVal mot As String, ByVal Lcolor As Color)
-		Dim depart As Integer = 1
+		Dim depart As Integer = 0
 		While depart <> -1
 			depart = changebackcouleur(rtb, mot, Lcolor, depart)
 		End While
-		depart = 1
+		depart = 0
 		Dim nb As Integer = 0
 		While depart <> -1
 			' This caps the second pass at 201 searches.

@@ -157,8 +157,9 @@ Module ManageTools
 
 
         ' With equal counts, a change is detected only when the name at the selected index
-        ' differs; renames at other positions go unnoticed.
-        If ComboPATHtools.Items.Count = GlobalComboListe.Items.Count Then
+        ' differs; renames at other positions go unnoticed, and so does any rename while nothing
+        ' is selected.
+        If ComboPATHtools.Items.Count = GlobalComboListe.Items.Count And CurrentToolsList <> -1 Then
 
             Dim S1 As String = GlobalComboListe.Items(GlobalComboListe.SelectedIndex).ToString
             Dim S2 As String = ComboPATHtools.Items(GlobalComboListe.SelectedIndex).ToString
@@ -351,15 +352,16 @@ Module ManageTools
                                 If T_S <> "" Then
                                     Dim n As Integer = CInt(T_S)
                                     ' These tests run in order, and later matches overwrite
-                                    ' earlier ones. For example, t_gorge_int first gets 2, then 4.
+                                    ' earlier ones. For example, t_gorge_int first gets 2, then 4,
+                                    ' and t_filetage_int first gets 6, then 3.
                                     ' Drills and centre drills take their diameter as size.
                                     tailleTool(n) = 2
                                     typeTool(n) = 6
                                     If tool1.IMAGE_TOOL.IndexOf("t_couteau") <> -1 Then typeTool(n) = 1
                                     If tool1.IMAGE_TOOL.IndexOf("t_gorge") <> -1 Then typeTool(n) = 2
+                                    If tool1.IMAGE_TOOL.IndexOf("t_filetage") <> -1 Then typeTool(n) = 6
                                     If tool1.IMAGE_TOOL.IndexOf("t_filetage_int") <> -1 Or tool1.IMAGE_TOOL.IndexOf("t_alesage.jpg") <> -1 Or tool1.IMAGE_TOOL.IndexOf("t_alesage.jpg") <> -1 Then typeTool(n) = 3
                                     If tool1.IMAGE_TOOL.IndexOf("t_gorge_int") <> -1 Then typeTool(n) = 4
-                                    If tool1.IMAGE_TOOL.IndexOf("t_filetage") <> -1 Then typeTool(n) = 6
                                     If tool1.IMAGE_TOOL.IndexOf("foret") <> -1 Or tool1.IMAGE_TOOL.IndexOf("pointage") <> -1 Then
                                         typeTool(n) = 5 : tailleTool(n) = tool1.Diametre
                                     End If

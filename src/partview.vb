@@ -104,6 +104,7 @@ Public Class PartView
         rectangle.Y = rectangle.Y - rectangle.Height
 
         e.Graphics.DrawRectangle(myPen, rectangle)
+        myPen.Dispose()
         ' An empty list has the end marker at index 0, so nothing is drawn.
         If Not selectedPoints(0).X = -0.01F Then
             If toolmode = 0 Then
@@ -151,6 +152,7 @@ Public Class PartView
         Dim mypen As New Pen(col)
         g.DrawLine(mypen, p.X, 0, p.X, ecran.Height)
         g.DrawLine(mypen, 0, p.Y, ecran.Width, p.Y)
+        mypen.Dispose()
     End Sub
 
     Private Sub drawPoint(ByVal g As Graphics, ByVal p As PointF, ByVal col As Color)
@@ -159,6 +161,7 @@ Public Class PartView
         rpoint = New Point(CncF.originePart.X + p.X * CncF.zoomPart, CncF.originePart.Y - p.Y * CncF.zoomPart)
 
         g.DrawEllipse(mypen, rpoint.X - 5, rpoint.Y - 5, 10, 10)
+        mypen.Dispose()
 
 
     End Sub
@@ -171,6 +174,7 @@ Public Class PartView
         rpoint1 = New Point(CncF.originePart.X + p1.X * CncF.zoomPart, CncF.originePart.Y - p1.Y * CncF.zoomPart)
 
         g.DrawLine(mypen, rpoint.X, rpoint.Y, rpoint1.X, rpoint1.Y)
+        mypen.Dispose()
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
@@ -229,6 +233,8 @@ Public Class PartView
     Private Sub ecran_MouseLeave(sender As Object, e As System.EventArgs) Handles ecran.MouseLeave
         activePoint.X = -2
         activePoint.Y = -2
+        ' As over the form or the text box, X at -1 stops edge scrolling once the cursor is gone.
+        ecranPoint.X = -1
         ecran.Refresh()
     End Sub
 
@@ -378,6 +384,9 @@ Public Class PartView
             End If
             If CncSlotted IsNot Nothing Then
                 CncSlotted.TextBody.Text = TextProg.Text
+            End If
+            If CncSlottedCircle IsNot Nothing Then
+                CncSlottedCircle.TextBody.Text = TextProg.Text
             End If
 
         End If

@@ -6,8 +6,8 @@ Module reNum
     Public Sub ReNumAuto(ByVal activeFile As CncFile, ByVal numauto As Integer)
         Dim longsectors As Long
         Dim projetdeb, projetfin As String
-        Dim indict As Short
-        Dim i1 As Short
+        Dim indict As Integer
+        Dim i1 As Integer
         Dim j1 As Short
         Dim ch As String, ch2 As String
         Dim ch1() As String

@@ -126,6 +126,7 @@ Public Class EditorTests
     Public Sub ToolCalls_FoundOutsideComments()
         Assert.Equal("12", TrouveM6("M6 T12 (ROUGHING)"))
         Assert.Equal("3", TrouveM6("T0303"))
+        Assert.Equal("10", TrouveM6("T1010"))
         Assert.Equal("1", TrouveM6("T1"))
         Assert.Equal("", TrouveM6("T5"))
         Assert.Equal("", TrouveM6("(T1 M6)"))

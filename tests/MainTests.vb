@@ -28,12 +28,12 @@ Public Class MainTests
     Public Sub Open_LoadsTheFileDetectsHeidenhainAndRecordsIt()
         Dim m As Main = NouveauMain()
         Dim chemin As String = Path.Combine(Dossier(), "open_test.h")
-        File.WriteAllText(chemin, "0 BEGIN PGM P1 MM" & vbLf & "1 L X10 Y5" & vbLf)
+        File.WriteAllText(chemin, "0 BEGIN PGM P1 MM" & vbLf & "1 L X10 Y5 ; ébauche" & vbLf)
         m.lectureFILE(chemin)
         SaveParamAppli.AddFileParam(chemin, "", "")
         Assert.Equal(chemin, m.activeFile.pathFile)
         Assert.Equal(2, m.activeFile.nbLines)
-        Assert.Equal({"0 BEGIN PGM P1 MM", "1 L X10 Y5"}, Lignes(m.activeFile.progaffich.Text))
+        Assert.Equal({"0 BEGIN PGM P1 MM", "1 L X10 Y5 ; ébauche"}, Lignes(m.activeFile.progaffich.Text))
         Assert.Equal("HEIDENHAIN CODE", m.activeFile.ComboLangage.Text)
         Assert.Contains("<file>" & chemin & "</file>", File.ReadAllText(Dossier("param.xml")))
     End Sub
@@ -59,6 +59,19 @@ Public Class MainTests
             Assert.Equal("Fichier", m.FileToolStripMenuItem.Text)
             Assert.Equal("Perçages sur cercle", m.BoltCircleToolStripMenuItem.Text)
             Assert.Equal("FRAISAGE", m.activeFile.ComboTypeMachine.Text)
+            Dim fichier As New ToolStripMenuItem("File")
+            fichier.DropDownItems.AddRange({New ToolStripSeparator, New ToolStripMenuItem("Quit")})
+            Dim menu As New MenuStrip
+            menu.Items.Add(fichier)
+            Dim f As New Form
+            f.Controls.Add(menu)
+            Traduction.traducAll(f)
+            Assert.Equal("Quitter", fichier.DropDownItems(1).Text)
+
+            File.WriteAllText(Dossier("loca.txt"), "")
+            Thread.CurrentThread.CurrentUICulture = New CultureInfo("zh-CN")
+            m = New Main
+            Assert.Equal("zh-CHS", WriteTxt.LangageApplication)
         Finally
             Traduction.ParamTraduction = Nothing
             Thread.CurrentThread.CurrentCulture = culture
@@ -91,6 +104,12 @@ Public Class MainTests
         m.activeFile.progaffich.Text = "G0 X0" & vbLf & "G1 X5" & vbLf & "M30"
         m.RenumberLinesTool10.PerformClick()
         Assert.Equal({"N0010 G0 X0", "N0020 G1 X5", "N0030 M30"}, Lignes(m.activeFile.progaffich.Text))
+        ' a program of more than 10000 lines, left uncoloured
+        Dim chemin As String = Path.Combine(Dossier(), "long_test.iso")
+        File.WriteAllText(chemin, String.Join(vbLf, Enumerable.Repeat("G1 X1", 10001)))
+        m.lectureFILE(chemin)
+        m.RenumberLinesToolStripMenuItem.PerformClick()
+        Assert.Equal("N50005 G1 X1", Lignes(m.activeFile.progaffich.Text)(10000))
     End Sub
 
     <Fact>
@@ -115,10 +134,11 @@ Public Class MainTests
     Public Sub Convert_GCodeToHeidenhainInANewEditor()
         Dim m As Main = NouveauMain()
         Dim source As CncFile = m.activeFile
-        source.progaffich.Text = "T1 M6" & vbLf & "G1 X10.5 Y-3 F100" & vbLf & "G2 X20 Y0 R5" & vbLf & "X30"
+        source.progaffich.Text = "T1 M6" & vbLf & "G1 X10.5 Y-3 F100" & vbLf & "G2 X20 Y0 R5" & vbLf & "X30" & vbLf & "G0 X0 Y0" & vbLf & "T1010 M6"
         m.GCODEToHeidenhainToolStripMenuItem.PerformClick()
         Assert.NotSame(source, m.activeFile)
-        Assert.Equal({"0 BEGIN PGM CONVERT MM;", "1 TOOL CALL 1;", "2 L  X10,5 Y-3 ;", "3 CR X20 Y0 R5 DR-;", "4 END PGM CONVERT MM;"},
+        Assert.Equal({"0 BEGIN PGM CONVERT MM;", "1 TOOL CALL 1;", "2 L  X10,5 Y-3 ;", "3 CR X20 Y0 R5 DR-;", "4 L  X0 Y0 ;", "5 TOOL CALL 10;",
+                      "6 END PGM CONVERT MM;"},
                      Lignes(m.activeFile.progaffich.Text))
     End Sub
 

@@ -72,6 +72,13 @@ Public Class OperationsTests
         Dim l As String() = Lignes(s.TextBody.Text)
         Assert.Equal({"G1 Z-0.4;", "G1 Z-0.8;", "G1 Z-1;"}, l.Where(Function(x) x.StartsWith("G1 Z")))
         Assert.Equal({"G0 G40 Z0;", "G0 X10 Y10;", "G1 Z-0.4;"}.Concat(contour).Concat({"G0 Z0;"}), l.Take(11))
+        Dim culture As CultureInfo = Thread.CurrentThread.CurrentCulture
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("fr-FR")
+        s.Profpasses.Value = 0.5D
+        Thread.CurrentThread.CurrentCulture = culture
+        l = Lignes(s.TextBody.Text)
+        Assert.Equal({"G1 Z-0.5;", contour(2)}, {l(2), l(5)})
+        s.Profpasses.Value = 0.4D
         s.BtnAddGcode.PerformClick()
         Assert.Equal(33, Lignes(f.progaffich.Text).Length)
     End Sub
@@ -86,6 +93,9 @@ Public Class OperationsTests
         s.Lenght.Value = 40
         Assert.Equal(10D, Math.Round(s.posX1.Value, 2))
         Assert.Equal(50D, Math.Round(s.posY1.Value, 2))
+        s.AngleFirst.Value = 0
+        s.Lenght.Value = 200
+        Assert.Equal({200D, 10D}, {s.posX1.Value, Math.Round(s.posY1.Value, 2)})
     End Sub
 
     <Fact>
@@ -104,6 +114,11 @@ Public Class OperationsTests
         Dim passe As Func(Of String, String()) = Function(z) {"G0 X50 Y0;", "G1 Z" & z & ";", "G3 X0 Y50 R50;", "G1 G41 X0 Y55;",
             "G3 X0 Y45 R5;", "G2 X45 Y0 R45;", "G3 X55 Y0 R5;", "G3 X0 Y55 R55;", "G1 G40 X0 Y50;", "G0 Z0;"}
         Assert.Equal(passe("-0.5").Concat(passe("-1")), Lignes(s.TextBody.Text))
+        Dim culture As CultureInfo = Thread.CurrentThread.CurrentCulture
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("fr-FR")
+        s.BigRayon.Value = 50.5D
+        Thread.CurrentThread.CurrentCulture = culture
+        Assert.Equal("G3 X0 Y50.5 R50.5;", Lignes(s.TextBody.Text)(2))
         s.BtnAddGcode.PerformClick()
         Assert.Equal(20, Lignes(f.progaffich.Text).Length)
     End Sub
@@ -117,6 +132,15 @@ Public Class OperationsTests
         Clic(pv.ecran, 140, 314)
         Clic(pv.ecran, 40, 364)
         Assert.Equal({"G01 X100 Y50;", "G01 X0 Y0;"}, Lignes(pv.TextProg.Text))
+        ' the cursor rests near the right edge, then leaves the window: the view does not scroll
+        Dim origine As Point = m.activeFile.originePart
+        Dim privees As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        GetType(Control).GetMethod("OnMouseMove", privees).Invoke(pv.ecran, {New MouseEventArgs(MouseButtons.None, 0, pv.ecran.Width - 5, 200, 0)})
+        GetType(Control).GetMethod("OnMouseLeave", privees).Invoke(pv.ecran, {EventArgs.Empty})
+        For tick As Integer = 1 To 2
+            GetType(PartView).GetMethod("Timer1_Tick", privees).Invoke(pv, {Nothing, EventArgs.Empty})
+        Next
+        Assert.Equal(origine, m.activeFile.originePart)
         pv.BtnValid.PerformClick()
         Assert.Equal({"G01 X100 Y50;", "G01 X0 Y0;"}, Lignes(m.activeFile.progaffich.Text))
     End Sub

@@ -42,6 +42,12 @@ Public Class ToolTests
             tuile.WriteCallToolToolStripMenuItem.PerformClick()
             Assert.Equal(langue.Value, Lignes(f.progaffich.Text))
         Next
+        ' a list removed while the second one is selected: the next resyncs keep the one left
+        f.ComboListe.SelectedIndex = 1
+        File.Delete(Path.Combine(Environment.GetEnvironmentVariable("ALLUSERSPROFILE"), "VeltaVo", "TOOL CUT MANAGER", "listoftools", f.ComboListe.Items(0) & ".lto"))
+        ManageTools.ListeCuttingTools(f.ReceptTool, f.ComboListe, f)
+        ManageTools.ListeCuttingTools(f.ReceptTool, f.ComboListe, f)
+        Assert.Single(f.ComboListe.Items)
     End Sub
 
     <Fact>
@@ -53,6 +59,9 @@ Public Class ToolTests
         Assert.Equal("12", t.recupPOT("B"))
         Assert.Equal("", t.recupPOT("C"))
         Assert.Equal("", New C_TOOL().recupPOT("A"))
+        t.POT = "BA:3;A:3;"
+        t.addPOT("A", "7")
+        Assert.Equal("BA:3;A:7;", t.POT)
     End Sub
 
     <Fact>
