@@ -68,12 +68,9 @@ Public Class GCODEtoHEIDENHAIN
                     End If
 
                     ' The G word must be followed by a space, so "G1X10" does not change the mode.
-                    ' The checks run G0, G1, G2, G3 in turn, so the last match wins. A rapid move
-                    ' gives an L block too, and it ends an arc mode.
-                    If LigneActuelle.IndexOf("G0 ") <> -1 Or LigneActuelle.IndexOf("G00 ") <> -1 Then
-                        ModeG = "G1"
-                    End If
-                    If LigneActuelle.IndexOf("G1 ") <> -1 Or LigneActuelle.IndexOf("G01 ") <> -1 Then
+                    ' The checks run G1, G2, G3 in turn, so the last match wins. A rapid move (G0)
+                    ' gives an L block as G1 does, and so it ends an arc mode.
+                    If LigneActuelle.IndexOf("G0 ") <> -1 Or LigneActuelle.IndexOf("G00 ") <> -1 Or LigneActuelle.IndexOf("G1 ") <> -1 Or LigneActuelle.IndexOf("G01 ") <> -1 Then
                         ModeG = "G1"
                     End If
                     If LigneActuelle.IndexOf("G2 ") <> -1 Or LigneActuelle.IndexOf("G02 ") <> -1 Then
