@@ -27,7 +27,7 @@ Partial Class FormGlobalization
         Me.R_de_DE = New System.Windows.Forms.RadioButton()
         Me.R_it_IT = New System.Windows.Forms.RadioButton()
         Me.BtnOK = New System.Windows.Forms.Button()
-        Me.R_pr_PR = New System.Windows.Forms.RadioButton()
+        Me.R_pt_BR = New System.Windows.Forms.RadioButton()
         Me.R_zh_CHS = New System.Windows.Forms.RadioButton()
         Me.SuspendLayout()
         '
@@ -84,15 +84,15 @@ Partial Class FormGlobalization
         Me.BtnOK.Text = "OK and Restart"
         Me.BtnOK.UseVisualStyleBackColor = True
         '
-        'R_pr_PR
+        'R_pt_BR
         '
-        Me.R_pr_PR.AutoSize = True
-        Me.R_pr_PR.Location = New System.Drawing.Point(19, 124)
-        Me.R_pr_PR.Name = "R_pr_PR"
-        Me.R_pr_PR.Size = New System.Drawing.Size(118, 17)
-        Me.R_pr_PR.TabIndex = 7
-        Me.R_pr_PR.Text = "Português Brasileiro"
-        Me.R_pr_PR.UseVisualStyleBackColor = True
+        Me.R_pt_BR.AutoSize = True
+        Me.R_pt_BR.Location = New System.Drawing.Point(19, 124)
+        Me.R_pt_BR.Name = "R_pt_BR"
+        Me.R_pt_BR.Size = New System.Drawing.Size(118, 17)
+        Me.R_pt_BR.TabIndex = 7
+        Me.R_pt_BR.Text = "Português Brasileiro"
+        Me.R_pt_BR.UseVisualStyleBackColor = True
         '
         'R_zh_CHS
         '
@@ -110,7 +110,7 @@ Partial Class FormGlobalization
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(205, 221)
         Me.Controls.Add(Me.R_zh_CHS)
-        Me.Controls.Add(Me.R_pr_PR)
+        Me.Controls.Add(Me.R_pt_BR)
         Me.Controls.Add(Me.BtnOK)
         Me.Controls.Add(Me.R_it_IT)
         Me.Controls.Add(Me.R_de_DE)
@@ -130,6 +130,6 @@ Partial Class FormGlobalization
     Friend WithEvents R_de_DE As System.Windows.Forms.RadioButton
     Friend WithEvents R_it_IT As System.Windows.Forms.RadioButton
     Friend WithEvents BtnOK As System.Windows.Forms.Button
-    Friend WithEvents R_pr_PR As System.Windows.Forms.RadioButton
+    Friend WithEvents R_pt_BR As System.Windows.Forms.RadioButton
     Friend WithEvents R_zh_CHS As System.Windows.Forms.RadioButton
 End Class

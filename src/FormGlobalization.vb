@@ -29,7 +29,7 @@ Public Class FormGlobalization
             R_it_IT.Checked = True
         End If
         If WriteTxt.LangageApplication = "pt-BR" Then
-            R_pr_PR.Checked = True
+            R_pt_BR.Checked = True
         End If
         If WriteTxt.LangageApplication = "zh-CHS" Then
             R_zh_CHS.Checked = True
@@ -47,7 +47,7 @@ Public Class FormGlobalization
         If R_de_DE.Checked = True Then langue = "de-DE"
         If R_fr_FR.Checked = True Then langue = "fr-FR"
         If R_it_IT.Checked = True Then langue = "it-IT"
-        If R_pr_PR.Checked = True Then langue = "pt-BR"
+        If R_pt_BR.Checked = True Then langue = "pt-BR"
         If R_zh_CHS.Checked = True Then langue = "zh-CHS"
         ' Saved before restarting so the new process reads the new language.
         WriteTxt.SauverTexte(WriteTxt.UserFolder + "\loca.txt", langue)

@@ -61,11 +61,7 @@ Public Class SlottedHole
 
     End Sub
 
-    ''' <summary>
-    ''' Despite its name, this handler runs on Lenght changes. Diameter is handled by
-    ''' Diameter_ValueChanged_1.
-    ''' </summary>
-    Private Sub Diameter_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lenght.ValueChanged
+    Private Sub Lenght_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lenght.ValueChanged
 
         generePatternChange()
     End Sub
@@ -88,7 +84,7 @@ Public Class SlottedHole
         generePatternChange()
     End Sub
 
-    Private Sub Diameter_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Diameter.ValueChanged
+    Private Sub Diameter_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Diameter.ValueChanged
 
         generePatternChange()
     End Sub
@@ -115,7 +111,7 @@ Public Class SlottedHole
 
     End Sub
 
-    Private Sub BoltHolePattern_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub SlottedHole_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         IsLoad = True
         Me.generePatternChange()
         traducAll(Me)

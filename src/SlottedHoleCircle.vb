@@ -137,7 +137,7 @@ Public Class SlottedHoleCircle
         generePatternChange()
     End Sub
 
-    Private Sub Diameter_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AngleEcart.ValueChanged
+    Private Sub AngleEcart_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AngleEcart.ValueChanged
         generePatternChange()
     End Sub
 
@@ -157,7 +157,7 @@ Public Class SlottedHoleCircle
         generePatternChange()
     End Sub
 
-    Private Sub Diameter_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DiameterWidth.ValueChanged
+    Private Sub DiameterWidth_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DiameterWidth.ValueChanged
         generePatternChange()
     End Sub
 
@@ -185,7 +185,7 @@ Public Class SlottedHoleCircle
 
 #End Region
 
-    Private Sub BoltHolePattern_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub SlottedHoleCircle_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' This flag must be set before the call below, or generation exits at once.
         IsLoad = True
         generePatternChange()
