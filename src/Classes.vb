@@ -280,34 +280,34 @@ Public Class C_TOOLS
     Public Function GetByID(ByVal ID_STR As String) As C_TOOL
         Dim Pos As Integer
         Dim VObj As C_TOOL
-        Dim indent As C_TOOL = Nothing
+        Dim trouve As C_TOOL = Nothing
         ' Only tools are searched. If IDs repeat, the last match wins, and Nothing means none was
         ' found.
         For Pos = 0 To _CParams.Count - 1
             VObj = DirectCast(_CParams(Pos), C_TOOL)
             If VObj.TYPE_ELEMENT = 0 Then
                 If VObj.ID_STR = ID_STR Then
-                    indent = VObj
+                    trouve = VObj
                 End If
             End If
         Next Pos
-        Return indent
+        Return trouve
     End Function
 
     Public Function GetListeByName(ByVal name As String) As C_TOOL
         Dim Pos As Integer
         Dim VObj As C_TOOL
-        Dim indent As C_TOOL = Nothing
+        Dim trouve As C_TOOL = Nothing
         ' Only list elements are checked, by exact name, and the last match wins.
         For Pos = 0 To _CParams.Count - 1
             VObj = DirectCast(_CParams(Pos), C_TOOL)
             If VObj.TYPE_ELEMENT = 1 Then
                 If VObj.GROUPE_TOOL = name Then
-                    indent = VObj
+                    trouve = VObj
                 End If
             End If
         Next Pos
-        Return indent
+        Return trouve
     End Function
 
     Public Function GetCountByName(ByVal name As String) As Integer

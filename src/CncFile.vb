@@ -341,9 +341,9 @@ Partial Public Class CncFile
         Try
             ' Start returns without waiting for the tool editor, so the button is disabled only
             ' while it launches. A failed launch is ignored.
-            Dim startinfo As New Process
-            startinfo.StartInfo.FileName = ManageTools.PathProgramFile
-            startinfo.Start()
+            Dim proc As New Process
+            proc.StartInfo.FileName = ManageTools.PathProgramFile
+            proc.Start()
         Catch ex As Exception
         End Try
         Me.Cursor = System.Windows.Forms.Cursors.Default
@@ -569,10 +569,10 @@ Partial Public Class CncFile
                 End If
                 WriteTxt.SauverTexte(path, progaffich.Text)
                 Try
-                    Dim startinfo As New Process
-                    startinfo.StartInfo.FileName = appsimulCNC
-                    startinfo.StartInfo.Arguments = """" & path & """"
-                    startinfo.Start()
+                    Dim proc As New Process
+                    proc.StartInfo.FileName = appsimulCNC
+                    proc.StartInfo.Arguments = """" & path & """"
+                    proc.Start()
                 Catch ex As Exception
                     MsgBox("Error : " & ex.Message)
                 End Try

@@ -418,10 +418,10 @@ Public Class Main
 
         ' The converted text goes to a new child, which becomes activeFile. The source window
         ' keeps its text.
-        Dim dique As GCODEtoHEIDENHAIN = New GCODEtoHEIDENHAIN(activeFile.progaffich.Text)
-        dique.traiteProg()
+        Dim convertisseur As GCODEtoHEIDENHAIN = New GCODEtoHEIDENHAIN(activeFile.progaffich.Text)
+        convertisseur.traiteProg()
         Dim NewFichier As New CncFile
-        NewFichier.progaffich.Text = dique.sourceHei
+        NewFichier.progaffich.Text = convertisseur.sourceHei
         NewFichier.MdiParent = Me
         NewFichier.Text = "test"
         NewFichier.Show()
@@ -433,12 +433,12 @@ Public Class Main
     Private Sub InchToMetricToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InchToMetricToolStripMenuItem.Click
 
         ' 25.4 mm to the inch. The Metric to Inch handler uses its reciprocal, 0.03937008.
-        Dim dique As TransformValue = New TransformValue(activeFile.progaffich.Text, 25.4F)
+        Dim convertisseur As TransformValue = New TransformValue(activeFile.progaffich.Text, 25.4F)
 
-        dique.traiteProg()
+        convertisseur.traiteProg()
 
         Dim NewFichier As New CncFile
-        NewFichier.progaffich.Text = dique.sourceNew
+        NewFichier.progaffich.Text = convertisseur.sourceNew
         NewFichier.MdiParent = Me
         NewFichier.Text = "test"
         NewFichier.Show()
@@ -449,12 +449,12 @@ Public Class Main
 
     Private Sub MetricToInchToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MetricToInchToolStripMenuItem.Click
 
-        Dim dique As TransformValue = New TransformValue(activeFile.progaffich.Text, 0.03937008F)
+        Dim convertisseur As TransformValue = New TransformValue(activeFile.progaffich.Text, 0.03937008F)
 
-        dique.traiteProg()
+        convertisseur.traiteProg()
 
         Dim NewFichier As New CncFile
-        NewFichier.progaffich.Text = dique.sourceNew
+        NewFichier.progaffich.Text = convertisseur.sourceNew
         NewFichier.MdiParent = Me
         NewFichier.Text = "test"
         NewFichier.Show()

@@ -137,22 +137,22 @@ Public Class SlottedHole
     Private Function GenereAllPasseForLum(ByVal lum As CLumiere) As String
         Dim Gtxt As String = ""
         Dim Z As Single = Convert.ToSingle(Me.depprof.Value)
-        Dim detend As Single = Convert.ToSingle(Me.depprof.Value)
+        Dim progress_Prof As Single = Convert.ToSingle(Me.depprof.Value)
         Dim profind As Single = Convert.ToSingle(Me.finprof.Value)
-        detend -= Convert.ToSingle(Me.Profpasses.Value)
+        progress_Prof -= Convert.ToSingle(Me.Profpasses.Value)
 
-        If detend < profind Then detend = profind
-        Do While detend >= profind
+        If progress_Prof < profind Then progress_Prof = profind
+        Do While progress_Prof >= profind
             Gtxt &= "G0 G40 Z" & Fonctions.HelperToGCode(Math.Round(Z, 2)) & CNCFILE.EOB & WriteToolCall.Sl
             Gtxt &= "G0 X" & Fonctions.HelperToGCode(Math.Round(lum._X1, 2)) & " Y" & Fonctions.HelperToGCode(Math.Round(lum._Y1, 2)) & CNCFILE.EOB & WriteToolCall.Sl
-            Gtxt &= "G1 Z" & Fonctions.HelperToGCode(Math.Round(detend, 2)) & CNCFILE.EOB & WriteToolCall.Sl
+            Gtxt &= "G1 Z" & Fonctions.HelperToGCode(Math.Round(progress_Prof, 2)) & CNCFILE.EOB & WriteToolCall.Sl
             Gtxt &= GenereTrajectForLum(lum)
             Gtxt &= "G0 Z" & Fonctions.HelperToGCode(Math.Round(Z, 2)) & CNCFILE.EOB & WriteToolCall.Sl
             ' The clamp assigns profind exactly, so this equality ends the loop after the pass at
             ' End Z. The loop ends because Progress Z cannot go below 0.1.
-            If detend = profind Then Exit Do
-            detend -= Convert.ToSingle(Me.Profpasses.Value)
-            If detend < profind Then detend = profind
+            If progress_Prof = profind Then Exit Do
+            progress_Prof -= Convert.ToSingle(Me.Profpasses.Value)
+            If progress_Prof < profind Then progress_Prof = profind
         Loop
         Return Gtxt
     End Function

@@ -76,8 +76,8 @@ Public Class Terminal
             comport.Write(txtSendData.Text)
         ElseIf rbHex.Checked Then
             Try
-                Dim hexstring As Byte() = HexStringToByteArray(txtSendData.Text)
-                comport.Write(hexstring, 0, hexstring.Length)
+                Dim hexbytes As Byte() = HexStringToByteArray(txtSendData.Text)
+                comport.Write(hexbytes, 0, hexbytes.Length)
             Catch errormsg As Exception
                 Log(errormsg.Message)
             End Try

@@ -48,12 +48,12 @@ Module Traduction
     Public Sub tradControl(obj As Object)
         If ParamTraduction Is Nothing Then Exit Sub
 
-        Dim hasInterro As Boolean = False
+        Dim hasDeuxPoints As Boolean = False
         ' "Tool number :" is looked up as "tool number" and gets " :" back after translation. A
         ' blank translation leaves the text unchanged.
         Dim s As String = obj.text.Trim.ToLower
         If s.IndexOf(":") <> -1 Then
-            hasInterro = True
+            hasDeuxPoints = True
             s = s.Replace(":", "")
             s = s.Trim
         End If
@@ -62,7 +62,7 @@ Module Traduction
             Dim valTrad As String = ParamTraduction(s).ToString
             If valTrad.Trim <> "" Then
                 obj.text = valTrad
-                If hasInterro = True Then obj.text = valTrad & " :"
+                If hasDeuxPoints = True Then obj.text = valTrad & " :"
             End If
 
         End If
