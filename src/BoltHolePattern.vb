@@ -24,11 +24,10 @@ Public Class BoltHolePattern
         ' Nothing is generated until Load sets IsLoad.
         If Not IsLoad Then Exit Sub
 
-        radians = 0.017453292516666667
-        Dim centre As New PointF(Convert.ToSingle(posX.Value), Convert.ToSingle(posY.Value))
+        Dim centre As New PointF(posX.Value, posY.Value)
         Dim Gtxt As String = ""
         For i As Integer = 0 To HoleNumber.Value - 1
-            Dim trou As PointF = rotationpoint(centre, Convert.ToSingle(Diameter.Value / 2), Convert.ToSingle(AngleFirst.Value + i * 360 / HoleNumber.Value))
+            Dim trou As PointF = rotationpoint(centre, Diameter.Value / 2, AngleFirst.Value + i * 360 / HoleNumber.Value)
             Gtxt &= "X" & Fonctions.HelperToGCode(trou.X) & " Y" & Fonctions.HelperToGCode(trou.Y) & CNCFILE.EOB & WriteToolCall.Sl
         Next
         TextBody.Text = Gtxt

@@ -499,7 +499,6 @@ Partial Public Class CncFile
             ' message is shown.
             Exit Sub
         End Try
-        Dim nbt As Integer
         Dim k As Integer = -1
         ' Each "nom" child opens a new row, so within a "vc" element the name must come before its
         ' values. The row index counts names across the whole file: the third name read fills row
@@ -530,7 +529,6 @@ Partial Public Class CncFile
                 End If
             Next n
             ''--------------------------------------------------------------------------------------
-            nbt = 0
         Next nn
     End Sub
 

@@ -22,7 +22,6 @@ Public Class CustomScripts
         If WebBrowserConnexion.ReadyState = WebBrowserReadyState.Complete Then
             doc = WebBrowserConnexion.Document
             Dim Code As String = ""
-            Dim textName As String = ""
             For Each oInputElement In doc.GetElementsByTagName("textarea") ' je parcour chaque ligne de la collections
                 Dim id As String = oInputElement.GetAttribute("id")
 
@@ -53,11 +52,8 @@ Public Class CustomScripts
             Exit Sub
         End If
 
-        Dim txt As String
-
-        txt = TextBody.Text
         ' Replaces the current selection, or inserts at the caret.
-        CncFileF.progaffich.SelectedText = txt
+        CncFileF.progaffich.SelectedText = TextBody.Text
         CncFileF.PrepareColor(True)
         Me.Close()
     End Sub

@@ -113,8 +113,7 @@ Public Class Drill_Operation
             Exit Sub
         End If
 
-        Dim s As String = Me.TextHeader.Text & Me.TextBody.Text & Me.TextFooter.Text
-        CNCFILE.progaffich.SelectedText = s
+        CNCFILE.progaffich.SelectedText = Me.TextHeader.Text & Me.TextBody.Text & Me.TextFooter.Text
         CNCFILE.PrepareColor(True)
         Me.Close()
     End Sub

@@ -166,7 +166,6 @@ Public Class Main
         nombrelignes = 0
 
         While strReader.Peek > -1
-            Dim iLine As String = CStr(strReader.Peek)
             ' ReadLine accepts CR, LF or CRLF. Every line, the last one included, is stored with
             ' CRLF, so a save writes CRLF endings throughout.
             sline = strReader.ReadLine
@@ -232,9 +231,6 @@ Public Class Main
             ' even if the write throws.
             activeFile.pathFile = FichierACreer
             activeFile.Text = FichierACreer
-
-
-            Dim t As String = vbCr & vbLf
 
 
             WriteTxt.SauverTexte(activeFile.pathFile, activeFile.progaffich.Text)

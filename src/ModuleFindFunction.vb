@@ -6,8 +6,6 @@ Module ModuleFindFunction
     ''' T0303 are first rewritten as "M6 T3" so that they count as tool changes.
     ''' </summary>
     Function TrouveM6(ByVal strLigne As String) As String
-        Dim intpos As Integer
-
         Dim ch As String
         Dim boolok As Boolean
         Dim chretour As String = ""
@@ -84,7 +82,7 @@ Module ModuleFindFunction
         Dim donnee As Short
         Dim i As Long
         Dim j As Long
-        Dim ch, ch1, ch2 As String
+        Dim ch, ch1 As String
         Dim strtrav As String
         strtrav = vbCrLf & vbCrLf
         ' Supprimer les parenthéses et les textes contenus à l'intérieur:

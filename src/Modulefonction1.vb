@@ -147,7 +147,7 @@ Module Modulefonction1
     ''' A1 above, A2 not, l = 5 and k = 2 give "1452".
     ''' </summary>
     Public Function codeangle(ByRef anglecourant As Single, ByRef A1 As Single, ByRef A2 As Single, ByRef l As Short, ByRef k As Short) As String
-        Dim ch, ch2, ch3, ch4 As String
+        Dim ch, ch2, ch4 As String
         ch = CStr(l)
         If A1 > anglecourant Then ch2 = "1" Else ch2 = "2"
         If A2 > anglecourant Then ch2 = ch2 & "3" Else ch2 = ch2 & "4"
@@ -167,8 +167,6 @@ Module Modulefonction1
     Public Function droitesparralèle(ByRef cX1 As Single, ByRef cy1 As Single, ByRef CX2 As Single, ByRef CY2 As Single, ByRef CX3 As Single, ByRef CY3 As Single, ByRef CX4 As Single, ByRef CY4 As Single) As Short
         Dim droit1, droit2 As Double
         Dim droit3, droit4 As Double
-        Dim dr1, dr2, dr3 As Double
-        Dim AB As Byte
         Dim erreur As Short = 0
 
         cX1 = Math.Round(cX1, 3)

@@ -225,14 +225,12 @@ Module SaveParamAppli
     End Sub
 
     Public Function Nomfichier(ByVal nomcomplet As String) As String
-        Dim Resultat As String
         Dim Nom() As String
         ' Dir returns an empty string when the file is not found.
         If Dir(nomcomplet) <> "" Then
             Nom = Split(nomcomplet, "\", -1, CompareMethod.Text)
             ' This takes the part after the last backslash, so "C:\jobs\part.nc" gives "part.nc".
-            Resultat = Nom(UBound(Nom))
-            Return Resultat
+            Return Nom(UBound(Nom))
         Else
             MsgBox("Le fichier n'existe pas : " & nomcomplet)
             Return ""

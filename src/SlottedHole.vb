@@ -21,25 +21,24 @@ Public Class SlottedHole
         ' is generated until Load sets IsLoad.
         If Not IsLoad Then Exit Sub
 
-        Dim Gcode As String = ""
         radians = 0.017453292516666667
         degrees = 57.29577952383886
         Dim mylum As New CLumiere
 
-        mylum.X1() = Convert.ToSingle(posX.Value)
-        mylum.Y1() = Convert.ToSingle(posY.Value)
+        mylum.X1() = posX.Value
+        mylum.Y1() = posY.Value
         If CheckLenght.Checked And CheckAngle.Checked Then
             Dim LUM As PointF = New PointF(mylum.X1, mylum.Y1)
-            Dim LUM2 As PointF = rotationpoint(LUM, Convert.ToSingle(Lenght.Value), Convert.ToSingle(AngleFirst.Value))
+            Dim LUM2 As PointF = rotationpoint(LUM, Lenght.Value, AngleFirst.Value)
             ' Writing posX1 and posY1 re-enters this method through their ValueChanged handlers. A
             ' result outside -200..200 is held at the field's limit, as a typed value would be.
             posX1.Value = Math.Max(posX1.Minimum, Math.Min(posX1.Maximum, CDec(LUM2.X)))
             posY1.Value = Math.Max(posY1.Minimum, Math.Min(posY1.Maximum, CDec(LUM2.Y)))
         End If
-        mylum.X2() = Convert.ToSingle(posX1.Value)
-        mylum.Y2() = Convert.ToSingle(posY1.Value)
+        mylum.X2() = posX1.Value
+        mylum.Y2() = posY1.Value
         ' RAYON is half the Diameter field, for example 15 gives 7.5.
-        mylum.RAYON = Convert.ToSingle(Diameter.Value / 2)
+        mylum.RAYON = Diameter.Value / 2
 
         TextBody.Text = GenereAllPasseForLum(mylum)
 
@@ -136,10 +135,10 @@ Public Class SlottedHole
     ''' </summary>
     Private Function GenereAllPasseForLum(ByVal lum As CLumiere) As String
         Dim Gtxt As String = ""
-        Dim Z As Single = Convert.ToSingle(Me.depprof.Value)
-        Dim progress_Prof As Single = Convert.ToSingle(Me.depprof.Value)
-        Dim profind As Single = Convert.ToSingle(Me.finprof.Value)
-        progress_Prof -= Convert.ToSingle(Me.Profpasses.Value)
+        Dim Z As Single = Me.depprof.Value
+        Dim progress_Prof As Single = Me.depprof.Value
+        Dim profind As Single = Me.finprof.Value
+        progress_Prof -= Me.Profpasses.Value
 
         If progress_Prof < profind Then progress_Prof = profind
         Do While progress_Prof >= profind
@@ -151,7 +150,7 @@ Public Class SlottedHole
             ' The clamp assigns profind exactly, so this equality ends the loop after the pass at
             ' End Z. The loop ends because Progress Z cannot go below 0.1.
             If progress_Prof = profind Then Exit Do
-            progress_Prof -= Convert.ToSingle(Me.Profpasses.Value)
+            progress_Prof -= Me.Profpasses.Value
             If progress_Prof < profind Then progress_Prof = profind
         Loop
         Return Gtxt
@@ -204,11 +203,9 @@ Public Class SlottedHole
     End Function
     Private Sub BtnAddGcode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAddGcode.Click
 
-        Dim texte As String = Me.TextBody.Text
-
         ' Replaces the current selection in the program, or inserts at the caret when nothing is
         ' selected.
-        CNCFILE.progaffich.SelectedText = texte
+        CNCFILE.progaffich.SelectedText = Me.TextBody.Text
         CNCFILE.PrepareColor(True)
         Me.Close()
 

@@ -33,7 +33,6 @@ Public Class SlottedHoleCircle
             Exit Sub
         End If
        
-        Dim text As String = ""
         radians = 3.141592653 / 180
         degrees = 180 / 3.141592653
 
@@ -126,7 +125,6 @@ Public Class SlottedHoleCircle
         Catch ex As Exception
             LbNbLines.Text = "0 lines"
         End Try
-        Exit Sub
 
     End Sub
 
@@ -242,10 +240,9 @@ Public Class SlottedHoleCircle
     End Function
 
     Private Sub BtnAddGcode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAddGcode.Click
-        Dim txargcode As String = TextBody.Text
         ' The text is taken from TextBody as it stands. Hand edits go in too, but any value change
         ' regenerates the text and overwrites them.
-        CNCFILE.progaffich.SelectedText = txargcode
+        CNCFILE.progaffich.SelectedText = TextBody.Text
         CNCFILE.PrepareColor(True)
 
         

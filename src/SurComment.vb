@@ -151,8 +151,6 @@ Partial Public Class SurComment
 		Dim sf As New StringFormat
 
 		Dim textBrush As SolidBrush = New SolidBrush(Me.ForeColor)
-		Dim foreBrushF As SolidBrush = New SolidBrush(Color.Red)
-		Dim StopPen As Pen = New Pen(Color.Red, 2)
 		Dim origin As System.Drawing.Point
 		Dim comment As String
 		Dim toolnumber As String
@@ -188,8 +186,6 @@ Partial Public Class SurComment
 
 		Next
 		If Not textBrush Is Nothing Then textBrush.Dispose()
-		foreBrushF.Dispose()
-		StopPen.Dispose()
 		sf.Dispose()
 	End Sub
 

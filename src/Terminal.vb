@@ -2,7 +2,6 @@ Imports System.IO
 Public Class Terminal
 
     Private comport As New IO.Ports.SerialPort
-    Private CurrentDataMode As String
     Private PortOpen As Boolean = False
 
     Private Sub Terminal_FormClosed(ByVal sender As Object, _
@@ -28,7 +27,6 @@ Public Class Terminal
     End Sub
 
     Private Function OpenPort()
-        Dim statut As Boolean = False
         ' SerialPort refuses a PortName change while open, so the port is closed before the
         ' settings are applied.
         If comport.IsOpen = True Then
@@ -104,11 +102,9 @@ Public Class Terminal
 
     Private Sub Log(ByVal msg As String)
 
-        Dim infocolor As Color = Color.White
-
         rtfTerminal.SelectedText = String.Empty
         rtfTerminal.SelectionFont = New Font(rtfTerminal.SelectionFont, FontStyle.Bold)
-        rtfTerminal.SelectionColor = infocolor
+        rtfTerminal.SelectionColor = Color.White
         rtfTerminal.AppendText(msg & vbNewLine)
         rtfTerminal.ScrollToCaret()
     End Sub

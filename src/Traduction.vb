@@ -12,10 +12,7 @@ Module Traduction
     Public Sub traducAll(ctl As Control)
         tradControl(ctl)  ' traduction du control lui-même
 
-        Dim i As Integer
         If ParamTraduction Is Nothing Then Exit Sub
-
-        i = ctl.Controls.Count()
 
         ' traduction des sous-controls
         For Each ctlChild As Object In ctl.Controls
@@ -86,7 +83,7 @@ Module Traduction
     Public Sub ChargeDico(lg As String)
         Dim Chaine As String
         Dim stags(), sline() As String
-        Dim s1, s2 As String
+        Dim s1 As String
         Dim X As Integer
 
         lg = lg.Replace("-", "_")

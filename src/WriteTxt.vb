@@ -143,7 +143,6 @@ Module WriteTxt
         Dim sfileBase As String = FolderBase
         Dim oneFiles As String
         Dim oneFiles2 As String
-        Dim DirectoyFile2 As String
 
         Dim fileEntries As String()
 
@@ -159,8 +158,6 @@ Module WriteTxt
                 oneFiles2 = Replace(oneFiles2, "\", "")
                 ' The extension is matched anywhere in the name, so "a.xml.bak" is copied too.
                 If File.Exists(oneFiles) = True And (oneFiles2.IndexOf(".xml") <> -1 Or oneFiles2.IndexOf(".html") <> -1 Or oneFiles2.IndexOf(".png") <> -1 Or oneFiles2.IndexOf(".jpg") <> -1) Then
-                    'DirectoyFile2 par exemple toto.xml
-                    DirectoyFile2 = oneFiles2
                     If Up = True Then
                         CopieFileExecuteUp(oneFiles, FolderDest & "\" & oneFiles2)
                     Else

@@ -93,10 +93,7 @@ Module ManageTools
                 ' The folder can also hold directories, hence File.Exists. ".lto" may appear
                 ' anywhere in the name, and every occurrence is removed.
                 If File.Exists(fichier) = True And Fichierstemp.IndexOf(".lto") <> -1 Then
-                    Dim S As String
-                    S = Fichierstemp
-                    S = S.Replace(".lto", "")
-                    GlobalComboListe.Items.Add(S)
+                    GlobalComboListe.Items.Add(Fichierstemp.Replace(".lto", ""))
                 Else
 
                 End If
@@ -134,10 +131,7 @@ Module ManageTools
                 Fichierstemp = Replace(Fichierstemp, Path.DirectorySeparatorChar, "")
 
                 If File.Exists(fichier) = True And Fichierstemp.IndexOf(".lto") <> -1 Then
-                    Dim S As String
-                    S = Fichierstemp
-                    S = S.Replace(".lto", "")
-                    ComboPATHtools.Items.Add(S)
+                    ComboPATHtools.Items.Add(Fichierstemp.Replace(".lto", ""))
                 Else
 
                 End If
@@ -347,7 +341,7 @@ Module ManageTools
                                     stextDescript = stextDescript & tool1.TYPE_TOOL & " " & sep
                                     o1.CommentText = o1.CommentText & " " & tool1.TYPE_TOOL
                                 End If
-                                o1.LabelDescription.Text = stextDescript & "Long " & CStr(tool1.Longeur) & sep
+                                o1.LabelDescription.Text = stextDescript & "Long " & tool1.Longeur & sep
 
                                 If T_S <> "" Then
                                     Dim n As Integer = CInt(T_S)
@@ -372,7 +366,7 @@ Module ManageTools
 
                             Else
 
-                                o1.LabelDescription.Text = stextDescript & "Ø " & CStr(tool1.Diametre) & sep & "Long " & CStr(tool1.Longeur) & sep
+                                o1.LabelDescription.Text = stextDescript & "Ø " & tool1.Diametre & sep & "Long " & tool1.Longeur & sep
 
                                 o1.CommentText = o1.CommentText & " Ø " & tool1.Diametre
                                 If T_S <> "" Then
@@ -380,7 +374,7 @@ Module ManageTools
                                     ' In milling, the size is the diameter and the type is always
                                     ' 1.
                                     tailleTool(n) = tool1.Diametre
-                                    commentaireTool(n) = stextDescript & " - Long:" & CStr(tool1.Longeur) & " - (" & tool1.Commentaire & ")"
+                                    commentaireTool(n) = stextDescript & " - Long:" & tool1.Longeur & " - (" & tool1.Commentaire & ")"
                                     If commentaireTool(n) = "" Then commentaireTool(n) = stextDescript
                                     typeTool(n) = 1
                                 End If

@@ -68,8 +68,8 @@ Public Class PartView
     Private Sub ecran_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ecran.MouseMove
         ' Screen to part units, rounded to whole units, with Y flipped because screen Y grows
         ' downward. With origin (100, 300) and zoom 2, the pixel (150, 260) gives X25 Y20.
-        realPoint.X = CSng(Math.Round((e.X - CncF.originePart.X) / CncF.zoomPart))
-        realPoint.Y = CSng(Math.Round((CncF.originePart.Y - e.Y) / CncF.zoomPart))
+        realPoint.X = Math.Round((e.X - CncF.originePart.X) / CncF.zoomPart)
+        realPoint.Y = Math.Round((CncF.originePart.Y - e.Y) / CncF.zoomPart)
         ecranPoint.X = e.X
         ecranPoint.Y = e.Y
         Me.LabelXY.Text = "X" & CStr(realPoint.X) + " " + "Y" & CStr(realPoint.Y)
@@ -99,8 +99,8 @@ Public Class PartView
         Dim rectangle As Rectangle = New Rectangle(CncF.originePart.X, CncF.originePart.Y, 0, 0)
         ' The part box grows right and up from the origin. A width of 150 at zoom 2 draws 300 px,
         ' and Y moves up by the height because the rectangle is anchored at its top-left corner.
-        rectangle.Width = CInt(CSng(largX.Value * CncF.zoomPart))
-        rectangle.Height = CInt(CSng(largY.Value * CncF.zoomPart))
+        rectangle.Width = CInt(largX.Value * CncF.zoomPart)
+        rectangle.Height = CInt(largY.Value * CncF.zoomPart)
         rectangle.Y = rectangle.Y - rectangle.Height
 
         e.Graphics.DrawRectangle(myPen, rectangle)

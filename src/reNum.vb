@@ -4,23 +4,16 @@ Module reNum
     ''' numauto = 10 gives N0010, N0020, N0030.
     ''' </summary>
     Public Sub ReNumAuto(ByVal activeFile As CncFile, ByVal numauto As Integer)
-        Dim longsectors As Long
-        Dim projetdeb, projetfin As String
+        Dim projetdeb As String
         Dim indict As Integer
         Dim i1 As Integer
-        Dim j1 As Short
-        Dim ch As String, ch2 As String
-        Dim ch1() As String
+        Dim ch As String
 
-        Dim chLF As String
         projetdeb = activeFile.progaffich.Text
-        chLF = vbCrLf
         indict = numauto
 
-        j1 = 0
         i1 = 0
 
-        longsectors = projetdeb.Length
         projetdeb = "N" & Format(numauto, "0000") & " " & projetdeb
 
         i1 = projetdeb.IndexOf(CChar(vbLf), i1 + 1)
@@ -64,8 +57,6 @@ Module reNum
         Dim projetdeb As String
         Dim chLF As String
         Dim str As String
-        Dim str1 As String
-        Dim ch3 As String
         Dim donnee As Integer
 
         projetdeb = activeFile.progaffich.Text
@@ -84,9 +75,7 @@ Module reNum
                 donnee = str.IndexOf("N")
                 If donnee = 0 Then
 
-                    ch3 = str
-
-                    donnee = ch3.IndexOf(" ")
+                    donnee = str.IndexOf(" ")
 
                     If donnee = -1 Then
                         str = ""
@@ -118,9 +107,6 @@ Module reNum
         Dim projetdeb As String
         Dim chLF As String
         Dim str As String
-        Dim str1 As String
-        Dim ch3 As String
-        Dim donnee As Short
 
         projetdeb = activeFile.progaffich.Text
 
