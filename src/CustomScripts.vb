@@ -25,7 +25,7 @@ Public Class CustomScripts
             For Each oInputElement In doc.GetElementsByTagName("textarea") ' je parcour chaque ligne de la collections
                 Dim id As String = oInputElement.GetAttribute("id")
 
-                If Not oInputElement.InnerText Is Nothing Then 'si lment si lmnet nest pas null
+                If Not oInputElement.InnerText Is Nothing Then 'si l'element n'est pas null
                     If oInputElement.InnerText.Trim() <> "" Then
                         If id = "code" Then
                             ' InnerHtml keeps entities encoded, so they are decoded. The last

@@ -35,13 +35,10 @@ Public Class GCODEtoHEIDENHAIN
         ' still gives an L block.
         Dim ModeG As String
 
-
-        Dim OldModeG As String
-
         Dim ValeurX As Single
         Dim ValeurY As Single
 
-        ModeG = "" : OldModeG = ""
+        ModeG = ""
 
         sourceHei = "0 BEGIN PGM CONVERT MM;" & Sl
 

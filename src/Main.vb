@@ -232,7 +232,6 @@ Public Class Main
             activeFile.pathFile = FichierACreer
             activeFile.Text = FichierACreer
 
-
             WriteTxt.SauverTexte(activeFile.pathFile, activeFile.progaffich.Text)
 
 

@@ -17,8 +17,7 @@ Module ModuleTransfertCNC
 
         Dim xml As New XmlDocument
         xml.LoadXml("<d></d>")
-        Dim d As XmlElement, r As XmlElement, e As XmlElement
-        d = xml.CreateElement("data")
+        Dim r As XmlElement, e As XmlElement
         Dim indice As Integer = 0
         ' Ten identical config blocks are written, so whichever block the loader keeps, the values
         ' are the same.
@@ -74,8 +73,6 @@ Module ModuleTransfertCNC
             ' setting keeps its current value.
             Exit Sub
         End Try
-        Dim indice As Integer = -1
-        Dim Trouver As Boolean = False
 
         ' Every config element under the root is read in document order, so a later block
         ' overwrites values taken from an earlier one.

@@ -15,14 +15,12 @@ Module SaveParamAppli
         Dim DocXML As XmlDocument = New XmlDocument()
         Dim noeudTmp As XmlElement
         Dim noeudParent As XmlElement
-        Dim noeudParent2 As XmlElement
 
         ' This is the root element, and each recent file becomes one URL child under it.
         DocXML.LoadXml("<d></d>")
 
         'Génération du fichier de sauvegarde des FICHIERS RECENTS
         Dim i As Integer = 0
-        noeudParent2 = DocXML.CreateElement("data")
         ' Only slots 0 to 9 are written, so slots 10 and 11 stay in memory only and are not kept
         ' in the file.
         While i < 10

@@ -214,7 +214,6 @@ Public Class SlottedHoleCircle
     ''' </summary>
     Private Function GenereAllPasseForLum(ByVal txt As String) As String
         Dim newtx As String = ""
-        Dim profondeur As Single = depprof.Value
         Dim progress_Prof As Single = depprof.Value
         Dim zfin As Single = finprof.Value
 

@@ -14,7 +14,6 @@ Partial Public Class SurComment
 	''' Setting it to Nothing detaches them.
 	''' </summary>
 	Private WithEvents mParent As RichTextBox
-	Dim AutoSizing_Size As Size
 
 	Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
 		MyBase.OnHandleCreated(e)
@@ -147,7 +146,6 @@ Partial Public Class SurComment
 
 
 		Dim visLines As Integer() = GetVisibleLines()
-		Dim scfi As String = ""
 		Dim sf As New StringFormat
 
 		Dim textBrush As SolidBrush = New SolidBrush(Me.ForeColor)
@@ -159,7 +157,6 @@ Partial Public Class SurComment
 			' Only the first 9000 visible lines get marks. The counter still runs for the
 			' rest.
 			If nbC < 9000 Then
-				Dim sizing As SizeF = e.Graphics.MeasureString(scfi, Me.Font, origin, sf)
 				' Visible line numbers are treated as 1-based here and in FindText.
 				Dim p As Point = mParent.GetPositionFromCharIndex(mParent.GetFirstCharIndexFromLine(linenum - 1))
 				origin = New Point(2, (p.Y + decal) + Padding.Top)

@@ -22,7 +22,6 @@ Public Class TransformValue
         Dim GFindPos As Integer
         Dim LigneActuelle As String
 
-        Dim CompteurNumLigne As Integer = 1
         Dim ModeG As String
 
         ' Clearing sourceNew means a second call to traiteProg does not append to the previous

@@ -16,7 +16,6 @@ Module WriteTxt
         'travailler local
         CreatePathUser()
 
-        Dim TrouvePath As Boolean = False
         Try
             Dim strRepAlluserConf As String
 
@@ -25,7 +24,6 @@ Module WriteTxt
             strRepAlluserConf = System.Environment.GetEnvironmentVariable("ALLUSERSPROFILE") & "\CNC_PAD"
             If Directory.Exists(strRepAlluserConf) Then
                 UserFolder = strRepAlluserConf
-                TrouvePath = True
 
             End If
 

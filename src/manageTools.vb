@@ -201,7 +201,6 @@ Module ManageTools
         Dim childnode As XmlNode
         Dim all_tools As C_TOOLS
         Dim one_tool As C_TOOL
-        Dim IdTool As Integer
         'charge le fichier chemin & XML_FILE
 
         Try
@@ -222,8 +221,6 @@ Module ManageTools
         one_tool = New C_TOOL
         ' recupere l'objet c_tool_id   dans xml
         ' parcourt une liste d'elements 
-
-        IdTool = -1
 
         ' "tool" elements are matched at any depth. Inside each one, ID_STR must come before the
         ' other fields, because it starts a new object. The tool is added only when its endobj
